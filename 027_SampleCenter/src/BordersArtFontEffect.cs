@@ -1,0 +1,799 @@
+using System;
+using System.Drawing;
+using System.Windows.Forms;
+using C1.Win.C1Chart;
+
+namespace SampleCenter
+{
+	#region Borders
+	/// <summary>
+	/// Summary description for Borders.
+	/// </summary>
+	public class Borders : ChartSample
+	{
+		private Control[] _controls;
+		private ComboBox cb1;
+		private ComboBox cb2;
+		private NumericUpDown ud1;
+		private NumericUpDown ud2;
+		private Button btn1;
+		private Border _border;
+
+		protected override Control[] Controls
+		{
+			get
+			{
+				if (_controls == null)
+				{
+					cb1 = new ComboBox();
+					cb1.BackColor = SystemColors.Control;
+					cb1.DropDownStyle = ComboBoxStyle.DropDownList;
+					cb1.Items.AddRange(new object[] {
+														"ChartArea",
+														"Header",
+														"Footer",
+														"Legend"});
+					cb1.Location = new Point(10, 0);
+					cb1.Text = "ChartArea";
+					cb1.Width = 75;
+					cb1.SelectedIndexChanged += new System.EventHandler(this.ComboBoxChartElement_SelectedIndexChanged);
+
+					cb2 = new ComboBox();
+					cb2.BackColor = SystemColors.Control;
+					cb2.DropDownStyle = ComboBoxStyle.DropDownList;
+					FillComboBox(cb2, typeof(BorderStyleEnum));
+					// None is removed so the user cannot pick a style that hides the border they
+					// are editing.
+					cb2.Items.Remove(BorderStyleEnum.None);
+					cb2.Width = 85;
+					cb2.Location = new Point(cb1.Right + 5, 0);
+					cb2.SelectedIndexChanged += new System.EventHandler(this.ComboBoxBorder_SelectedIndexChanged);
+
+					btn1 = new Button();
+					btn1.Location = new Point(cb2.Right + 5, 0);
+					btn1.FlatStyle = FlatStyle.Flat;
+					btn1.Width = 45;
+					btn1.Height = 21;
+					btn1.Text = "Color";
+					btn1.Click += new System.EventHandler(this.ButtonColor_Click);
+					btn1.BackColorChanged += new System.EventHandler(this.ButtonColor_BackColorChanged);
+					
+					Label lbl1 = new Label();
+					lbl1.Location = new Point(btn1.Right + 5, 0);
+					lbl1.TextAlign = ContentAlignment.MiddleRight;
+					lbl1.Text = "Thickness";
+					lbl1.Width = 55;
+
+					ud1 = new NumericUpDown();
+					ud1.Location = new Point(lbl1.Right + 2, 2);
+					ud1.Width = 35;
+					ud1.BackColor = SystemColors.Control;
+					ud1.Minimum = 1;
+					ud1.Maximum = 10;
+					ud1.ValueChanged += new System.EventHandler(this.Thickness_ValueChanged);
+
+					Label lbl2 = new Label();
+					lbl2.Location = new Point(ud1.Right + 5, 0);
+					lbl2.TextAlign = ContentAlignment.MiddleRight;
+					lbl2.Text = "Rounding";
+					lbl2.Width = 55;
+
+					ud2 = new NumericUpDown();
+					ud2.Location = new Point(lbl2.Right + 2, 2);
+					ud2.Width = 35;
+					ud2.BackColor = SystemColors.Control;
+					ud2.Minimum = 0;
+					ud2.Maximum = 20;
+					ud2.ValueChanged += new System.EventHandler(this.Rounding_ValueChanged);
+
+					_controls = new Control[] { cb1, cb2, btn1, lbl1, ud1, lbl2, ud2};
+				}
+
+				return _controls;
+			}
+		}
+
+		public override void Load(C1Chart c1chart1) 
+		{
+			base.Load(c1chart1);
+
+			c1chart1.ChartArea.Style.Border.BorderStyle = BorderStyleEnum.Inset;
+
+			c1chart1.Legend.Visible = true;
+			c1chart1.Legend.Text = "Legend";
+			c1chart1.Legend.Style.Border.BorderStyle = BorderStyleEnum.Inset;
+
+			c1chart1.Header.Visible = true;
+			c1chart1.Header.Text = "Header";
+			c1chart1.Header.Style.Border.BorderStyle = BorderStyleEnum.Inset;
+
+			c1chart1.Footer.Visible = true;
+			c1chart1.Footer.Text = "Footer";
+			c1chart1.Footer.Style.Border.BorderStyle = BorderStyleEnum.Inset;
+
+			// Runs the picker handler once by hand so _border, the colour button and both spinners
+			// start out matching the chart area. This needs _controls to be built already, so
+			// Controls must have been read before Load is called.
+			ComboBoxChartElement_SelectedIndexChanged(_controls[0], EventArgs.Empty);
+		}
+
+		private void ComboBoxChartElement_SelectedIndexChanged(object sender, EventArgs e)
+		{
+			ComboBox cb = (ComboBox)sender;
+			// The handler switches on the displayed text, not the index, so these labels must stay
+			// the same as the items added to cb1.
+			switch (cb.Text)
+			{
+				case "ChartArea":
+					_border = c1chart1.ChartArea.Style.Border;
+					break;
+				case "Legend":
+					_border = c1chart1.Legend.Style.Border;
+					break;
+				case "Header":
+					_border = c1chart1.Header.Style.Border;
+					break;
+				case "Footer":
+					_border = c1chart1.Footer.Style.Border;
+					break;
+			}
+
+			if (_border != null)
+			{
+				// A border with no colour or a transparent one is given the palette foreground, so
+				// the colour button never shows an empty swatch and a later style change never
+				// writes an invisible colour back.
+				if (_border.Color.IsEmpty || _border.Color.Equals(Color.Transparent))
+				{
+					_border.Color = Palette.Fore;
+				}
+				btn1.BackColor = _border.Color;
+				// Setting the spinner values here raises their ValueChanged handlers, which write
+				// the same values back into _border. A thickness outside 1 to 10 or a rounding
+				// outside 0 to 20 makes NumericUpDown throw, so the ranges set in Controls must
+				// cover what the chart can hold.
+				ud1.Value = _border.Thickness;
+				ud2.Value = _border.Rounding.All;
+				// None was taken out of this list, so a border whose style is None leaves nothing
+				// selected, and the style handler then skips its write because SelectedItem is
+				// null.
+				cb2.SelectedItem = _border.BorderStyle;
+			}
+		}
+
+		private void ComboBoxBorder_SelectedIndexChanged(object sender, EventArgs e)
+		{
+			ComboBox cb = (ComboBox)sender;
+			if (_border != null && cb.SelectedItem != null)
+			{
+				_border.BorderStyle = (BorderStyleEnum)cb.SelectedItem;
+				// Changing the style also writes the button colour back, keeping the colour chosen
+				// for this element even if the chart resets it along with the style.
+				_border.Color = btn1.BackColor;
+			}
+		}
+
+		private void ButtonColor_Click(object sender, EventArgs e)
+		{
+			Button btn = (Button)sender;
+			ColorDialog cd = new ColorDialog();
+			cd.Color = btn.BackColor;
+			if (cd.ShowDialog() == DialogResult.OK)
+			{
+				btn.BackColor = cd.Color;
+				if (_border != null)
+				{
+					_border.Color = btn.BackColor;
+				}
+			}
+		}
+
+		private void Thickness_ValueChanged(object sender, EventArgs e)
+		{
+			NumericUpDown ud = (NumericUpDown)sender;
+			if (_border != null) _border.Thickness = (int)ud.Value;
+		}
+
+		private void Rounding_ValueChanged(object sender, EventArgs e)
+		{
+			NumericUpDown ud = (NumericUpDown)sender;
+			if (_border != null) _border.Rounding.All = (int)ud.Value;
+		}
+
+		private void ButtonColor_BackColorChanged(object sender, EventArgs e)
+		{
+			Button btn = (Button)sender;
+			// Picks white or black caption text from the swatch brightness, so the word Color
+			// stays readable. For example, dark blue has a brightness below 0.5 and gets white
+			// text.
+			if (btn.BackColor.GetBrightness() < 0.5)
+				btn.ForeColor = Color.White;
+			else
+				btn.ForeColor = Color.Black;
+		}
+	}
+	#endregion
+	
+	#region Fonts
+	/// <summary>
+	/// Summary description for Fonts.
+	/// </summary>
+	public class Fonts : ChartSample
+	{
+		private Control[] _controls;
+		private ComboBox cb1;
+		private ComboBox cb2;
+		private ComboBox cb3;
+		private CheckBox cb4;
+		private CheckBox cb5;
+		private Style _style;
+
+		protected override Control[] Controls
+		{
+			get
+			{
+				if (_controls == null)
+				{
+					cb1 = new ComboBox();
+					cb1.BackColor = SystemColors.Control;
+					cb1.DropDownStyle = ComboBoxStyle.DropDownList;
+					cb1.Items.AddRange(new object[] {
+														"Header",
+														"Footer",
+														"Legend"});
+					cb1.Location = new Point(10, 0);
+					cb1.Text = "Header";
+					cb1.Width = 60;
+					cb1.SelectedIndexChanged += new System.EventHandler(this.ComboBoxChartElement_SelectedIndexChanged);
+
+					cb2 = new ComboBox();
+					cb2.BackColor = SystemColors.Control;
+					cb2.DropDownStyle = ComboBoxStyle.DropDownList;
+					System.Drawing.FontFamily[] fontFamilies = System.Drawing.FontFamily.Families;
+					string[] fonts = new string[fontFamilies.Length];
+					for (int i = 0; i < fonts.Length; i++)
+					{
+						fonts[i] = fontFamilies[i].Name;
+					}
+					cb2.Items.AddRange(fonts);
+					cb2.Location = new Point(cb1.Right + 10, 0);
+					cb2.SelectedIndexChanged += new System.EventHandler(this.ComboBoxFont_SelectedIndexChanged);
+
+					cb3 = new ComboBox();
+					cb3.BackColor = SystemColors.Control;
+					cb3.DropDownStyle = ComboBoxStyle.DropDownList;
+					cb3.Items.AddRange(new object[] {
+														8, 10, 12, 16, 20, 24, 32});
+					cb3.Location = new Point(cb2.Right + 10, 0);
+					cb3.Width = 40;
+					cb3.SelectedIndexChanged += new System.EventHandler(this.ComboBoxSize_SelectedIndexChanged);
+
+					cb4 = new CheckBox();
+					cb4.Location = new Point(cb3.Right + 10, 0);
+					cb4.FlatStyle = FlatStyle.Flat;
+					cb4.Width = 45;
+					cb4.Text = "Bold";
+					cb4.CheckedChanged += new System.EventHandler(this.CheckBoxBold_CheckChanged);
+
+					cb5 = new CheckBox();
+					cb5.Location = new Point(cb4.Right + 10, 0);
+					cb5.FlatStyle = FlatStyle.Flat;
+					cb5.Text = "Italic";
+					cb5.CheckedChanged += new System.EventHandler(this.CheckBoxItalic_CheckChanged);
+
+					_controls = new Control[] { cb1, cb2, cb3, cb4, cb5 };
+				}
+
+				return _controls;
+			}
+		}
+
+		public override void Load(C1Chart c1chart1) 
+		{
+			base.Load(c1chart1);
+
+			c1chart1.Legend.Visible = true;
+			c1chart1.Legend.Text = "Legend";
+
+			c1chart1.Header.Visible = true;
+			c1chart1.Header.Text = "Header";
+
+			c1chart1.Footer.Visible = true;
+			c1chart1.Footer.Text = "Footer";
+
+			// Fills the font, size and style pickers from the header's current font before the
+			// user touches them.
+			ComboBoxChartElement_SelectedIndexChanged(_controls[0], EventArgs.Empty);
+		}
+
+		private void ComboBoxChartElement_SelectedIndexChanged(object sender, EventArgs e)
+		{
+			ComboBox cb = (ComboBox)sender;
+			switch (cb.Text)
+			{
+				case "Legend":
+					_style = c1chart1.Legend.Style;
+					break;
+				case "Header":
+					_style = c1chart1.Header.Style;
+					break;
+				case "Footer":
+					_style = c1chart1.Footer.Style;
+					break;
+			}
+
+			if (_style != null)
+			{
+				// The name is written only when it differs, because assigning Text raises
+				// SelectedIndexChanged, and the font handler would then rebuild the font it
+				// already holds.
+				if (cb2.Text != _style.Font.Name)
+				{
+					cb2.Text = _style.Font.Name;
+				}
+
+				// Only whole sizes 8 to 32 are listed. A font with a fractional or unlisted size
+				// leaves nothing selected after the assignment, and the size handler would then
+				// fail casting a null item to int.
+				if (cb3.SelectedItem == null || ((int)cb3.SelectedItem != _style.Font.Size))
+				{
+					// The size is cut to an int because the items are boxed ints. Setting a boxed
+					// float would match none of them.
+					cb3.SelectedItem = (int)_style.Font.Size;
+				}
+
+				// Setting Checked raises CheckedChanged, but SetFontStyle makes no new font when
+				// the style bits come out unchanged.
+				cb4.Checked = (_style.Font.Style & FontStyle.Bold) > 0;
+				cb5.Checked = (_style.Font.Style & FontStyle.Italic) > 0;
+			}
+		}
+
+		private void ComboBoxFont_SelectedIndexChanged(object sender, EventArgs e)
+		{
+			ComboBox cb = (ComboBox)sender;
+			// This compares against the current name so that picking the same family again, or the
+			// update pushed in from the element picker, builds no new Font.
+			if (_style != null && _style.Font.Name != cb.Text)
+			{
+				Font font0 = _style.Font;
+				Font	font = new Font(cb.Text, font0.Size, font0.Style);
+				_style.Font = font;
+
+			}
+		}
+
+		private void ComboBoxSize_SelectedIndexChanged(object sender, EventArgs e)
+		{
+			ComboBox cb = (ComboBox)sender;
+			if (_style != null)
+			{
+				Font font0 = _style.Font;
+				// SelectedItem holds a boxed int. The explicit cast unboxes it, and passing it to
+				// Font widens it to float.
+				Font font = new Font(font0.Name, (int)cb.SelectedItem, font0.Style);
+				_style.Font = font;
+			}
+		}
+
+		/// <summary>
+		/// Adds or removes one FontStyle flag and keeps the other flags. A new Font is built only
+		/// when the result differs, because Font is immutable.
+		/// </summary>
+		private void SetFontStyle(FontStyle fs, bool enable)
+		{
+			if (_style != null)
+			{
+				Font current = _style.Font;
+				FontStyle styles = current.Style;
+				if (enable)
+					styles |= fs;
+				else
+					styles &= ~fs;
+
+				if (styles != current.Style)
+				{
+					Font f = new Font(current.Name, current.Size, styles);
+					_style.Font = f;
+				}
+			}
+		}
+
+		private void CheckBoxBold_CheckChanged(object sender, EventArgs e)
+		{
+			CheckBox cb = (CheckBox)sender;
+			SetFontStyle(FontStyle.Bold, cb.Checked);
+		}
+
+		private void CheckBoxItalic_CheckChanged(object sender, EventArgs e)
+		{
+			CheckBox cb = (CheckBox)sender;
+			SetFontStyle(FontStyle.Italic, cb.Checked);
+		}
+	}
+	#endregion
+	
+	#region AlphaBlending
+
+	/// <summary>
+	/// Summary description for AlphaBlending.
+	/// </summary>
+	public class AlphaBlending : ChartSample
+	{
+		private const int initialElevation = 45;
+		private const int initialRotation  = 45;
+		private Control[] _controls;
+
+		protected override Control[] Controls
+		{
+			get
+			{
+				if (_controls == null)
+				{
+					ComboBox group1 = new ComboBox();
+					group1.Location = new Point(10,0);              
+					group1.Width=70;
+					group1.Name = "cboxChartType";    
+					group1.Items.AddRange(new object[] {Chart2DTypeEnum.XYPlot,
+														   Chart2DTypeEnum.Pie,
+														   Chart2DTypeEnum.Bar,
+														   Chart2DTypeEnum.Area,
+														   Chart2DTypeEnum.Radar,
+														   Chart2DTypeEnum.Step});
+					group1.Text = "XYPlot";
+					group1.SelectedIndexChanged += new System.EventHandler(this.ComboBox_SelectedIndexChanged);
+
+					CheckBox cb1 = new CheckBox();
+					cb1.Location = new Point(group1.Right + 10, 0);
+					cb1.Width = 90;
+					cb1.Text = "Alpha Blend";
+					cb1.Click += new System.EventHandler(this.CheckBox_Clicked);
+
+					CheckBox cb2 = new CheckBox();
+					cb2.Location = new Point(cb1.Right + 10, 0);
+					cb2.Width = 100;
+					cb2.Text = "FillStyle Alpha";
+					cb2.Enabled = false;
+					cb2.Click += new System.EventHandler(this.CheckBox_Clicked);
+
+					Label label1 = new Label();
+					label1.Location = new Point(cb2.Right + 10, 0);
+					label1.Width = 55;
+					label1.TextAlign = ContentAlignment.MiddleCenter;
+					label1.Text = "Elevation"; 
+					NumericUpDown group2 = new NumericUpDown();
+					group2.Location = new Point(label1.Right, 0);
+					group2.Width=40;
+					group2.Name = "nudElevation";
+					group2.Minimum = -45;
+					group2.Maximum = 45;
+					group2.Increment = 5;
+					group2.Value = 45;
+					group2.ValueChanged += new System.EventHandler(this.UpDown_ValueChanged);
+
+					Label label2 = new Label();
+					label2.Location = new Point(group2.Right + 10, 0);
+					label2.Width = 50;
+					label2.TextAlign = ContentAlignment.MiddleCenter;
+					label2.Text = "Rotation"; 
+					NumericUpDown group3 = new NumericUpDown();
+					group3.Location = new Point(label2.Right, 0);
+					group3.Width=40;
+					group3.Name = "nudRotation";
+					group3.Minimum = -45;
+					group3.Maximum = 45;
+					group3.Increment = 5;
+					group3.Value = 45;
+					group3.ValueChanged += new System.EventHandler(this.UpDown_ValueChanged);
+
+					_controls = new Control[] { group1, cb1, cb2, label1, group2, label2, group3 };
+				}
+
+				return _controls;
+			}
+		}
+		
+		public override void Load(C1Chart c1Chart1)
+		{
+			base.Load (c1Chart1);			
+			SetChartData(c1Chart1);
+			
+			// set default view3d angles to make alphablending more obvious
+			c1Chart1.ChartArea.PlotArea.View3D.Depth    = initialElevation;
+			c1Chart1.ChartArea.PlotArea.View3D.Rotation = initialRotation;
+			c1Chart1.ChartArea.PlotArea.View3D.Elevation = initialElevation;
+
+			// set up filled radar chart
+			c1Chart1.ChartGroups.Group0.Radar.Filled = true;
+			c1Chart1.ChartArea.AxisY.Min = 5;
+			c1Chart1.ChartArea.AxisY.Max = 30;
+		       	                      
+			Image img = new Bitmap(System.Reflection.Assembly.GetExecutingAssembly().
+				GetManifestResourceStream("images.texture1.jpg"));
+			c1Chart1.BackgroundImage = img;
+			c1Chart1.Style.ImageAlignment = AlignImageEnum.StretchBestFit;
+
+			// different background colors for more obvious alphablending
+			Color myColor = Color.FromArgb(96, Color.Violet);
+			c1Chart1.Header.Style.BackColor = myColor;
+			c1Chart1.Footer.Style.BackColor = myColor;
+			c1chart1.Legend.Style.BackColor = myColor;
+			c1Chart1.ChartArea.Style.BackColor = myColor;
+			c1Chart1.ChartArea.PlotArea.BackColor = Color.FromArgb(64, Color.Blue);
+
+			c1Chart1.Header.Text = "Header\r\n-- An Alpha Blending Sample --";
+			c1Chart1.Header.Style.Border.BorderStyle = BorderStyleEnum.Inset;
+			c1Chart1.Footer.Text = "Footer\r\n-- An Alpha Blending Sample --";
+			c1Chart1.Footer.Style.Border.BorderStyle = BorderStyleEnum.Inset;
+
+			c1Chart1.Legend.Visible = true;
+			c1Chart1.Legend.Style.Border.BorderStyle = BorderStyleEnum.Inset;
+			c1Chart1.ChartArea.Style.Border.BorderStyle = BorderStyleEnum.Inset;
+			c1Chart1.ChartArea.PlotArea.Boxed = true;
+		}
+
+		public void SetChartData(C1Chart chart) 
+		{
+			// The chart is reset before the series are added, so styles from a sample shown
+			// earlier do not carry over. That means the settings made in Load must come after this
+			// call.
+			chart.Reset();
+
+			// Row 0 holds the shared X values and rows 1 to 4 each hold one series' Y values, so
+			// the loop runs from 1 to 4 and takes colour i-1.
+			double[][] testData = 
+				new double[][]	{ new double[]{1, 2, 3, 4, 5},
+									new double[]{20, 22, 19, 24, 25},
+									new double[]{16, 19, 15, 22, 18},
+									new double[]{10, 16, 17, 15, 23},
+									new double[]{8, 12, 10, 12, 15}};
+
+			Color[] colors = new Color[] {Color.Red, Color.Blue, Color.Green, Color.Yellow};
+
+			// pour the data
+			ChartDataSeriesCollection dataSeriesCollection = chart.ChartGroups[0].ChartData.SeriesList;
+			for (int i = 1; i <= 4; i++)
+			{
+				ChartDataSeries chartDataSeries = dataSeriesCollection.AddNewSeries();
+				chartDataSeries.X.CopyDataIn(testData[0]);
+				chartDataSeries.Y.CopyDataIn(testData[i]);
+				chartDataSeries.LineStyle.Color = colors[i-1];
+			}
+		}
+
+		private void ComboBox_SelectedIndexChanged(object sender, EventArgs e)
+		{
+			ComboBox cb = (ComboBox)sender;
+			if (cb.Name == "cboxChartType")
+			{
+				Chart2DTypeEnum chartType = (Chart2DTypeEnum)cb.SelectedItem;
+				c1chart1.ChartGroups.Group0.ChartType = chartType;
+
+				// Bar gets a shallower depth of 10 so the bars are not drawn too deep. All other
+				// types go back to the initial 45.
+				int depth = initialElevation;
+				bool enabled = true;
+				switch (chartType)
+				{
+					case Chart2DTypeEnum.Bar:
+						depth = 10;
+						break;
+					case Chart2DTypeEnum.XYPlot:
+					case Chart2DTypeEnum.Step:
+						// XYPlot and Step are drawn as lines with no fill, so the FillStyle Alpha
+						// box is disabled for them. _controls[2] refers to that checkbox, so its
+						// position in the array must stay fixed.
+						enabled = false;
+						break;
+				}
+
+				c1chart1.ChartArea.PlotArea.View3D.Depth = depth;
+				_controls[2].Enabled = enabled;
+			}
+		}
+
+		private void CheckBox_Clicked(object sender, EventArgs e)
+		{
+			CheckBox cb = (CheckBox)sender;
+			ChartDataSeriesCollection dataSeriesCollection = null;
+			dataSeriesCollection =  c1chart1.ChartGroups.Group0.ChartData.SeriesList;
+
+			if (cb.Text == "Alpha Blend")
+			{
+				// Alpha 64 makes the lines about 25% opaque. Unchecking gives 255, which
+				// Color.FromArgb applies to the stored RGB, so the colour goes back to fully
+				// opaque.
+				int alpha = (cb.Checked) ? 64 : 255;
+				foreach(ChartDataSeries dataSeries in dataSeriesCollection)
+				{
+					dataSeries.LineStyle.Color = Color.FromArgb((byte)alpha, dataSeries.LineStyle.Color);
+				}
+			}
+				// Change fillstyle alpha
+			else if (cb.Text == "FillStyle Alpha")
+			{
+				// Alpha 128 fills the series at about half opacity. 255 makes the fill opaque
+				// again.
+				int alpha = (cb.Checked) ? 128 : 255;
+				foreach(ChartDataSeries dataSeries in dataSeriesCollection)
+				{
+					dataSeries.FillStyle.Alpha = (byte)alpha;
+				}
+			}
+		}
+
+		private void UpDown_ValueChanged(object sender, EventArgs e)
+		{
+			NumericUpDown nud = (NumericUpDown)sender;
+			// The elevation and rotation spinners are both limited to -45 to 45 in steps of 5, so
+			// the angles reaching the chart stay in that range.
+			int angle = (int)nud.Value;
+
+			if (nud.Name == "nudElevation")
+			{
+				c1chart1.ChartArea.PlotArea.View3D.Elevation = angle;
+			}
+			else if (nud.Name == "nudRotation")
+			{
+				c1chart1.ChartArea.PlotArea.View3D.Rotation = angle;
+			}
+		}
+	}
+	#endregion
+
+	#region Translate
+	public class Translate: ChartSample
+	{
+		private Control[] _controls;
+		protected override Control[] Controls
+		{
+			get
+			{
+				if (_controls == null)
+				{
+					Button b = new Button();
+					b.Location = new Point(10, 0);
+					b.Width = 60;
+					b.Height = 20;
+					b.FlatStyle = FlatStyle.Flat;
+					b.Text = "Reset";
+					b.Click += new System.EventHandler(this.ButtonReset_Clicked);
+
+					_controls = new Control[]{b};
+				}
+				return _controls;
+			}
+		}
+
+		public override void Load(C1Chart c1chart1)
+		{
+			base.Load (c1chart1);
+			c1chart1.Reset();
+			int LEN = 20;
+			// This makes 20 points with X from 0 to 19 and Y spread evenly over [-1, 1).
+			double[] x = new double[LEN], y = new double[LEN];
+			Random rnd = new Random();
+			for (int i = 0; i < LEN; i++)
+			{
+				x[i] = i;
+				y[i] = 2 * (rnd.NextDouble() - 0.5);
+			}
+			ChartDataSeries cds = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
+			cds.LineStyle.Color = Palette.Dark1;
+			cds.LineStyle.Thickness = 2;
+			cds.SymbolStyle.Color = Palette.Light1;
+			cds.SymbolStyle.Shape = SymbolShapeEnum.Box;
+			cds.SymbolStyle.OutlineColor = Palette.Dark1;
+			cds.X.CopyDataIn(x);
+			cds.Y.CopyDataIn(y);
+			c1chart1.ChartGroups[0].ChartType = Chart2DTypeEnum.XYPlot;
+			// Every built-in action is unbound first, so the left drag only pans and no other
+			// action such as zoom also reacts.
+			foreach (C1.Win.C1Chart.Action act in c1chart1.Interaction.Actions)
+			{
+				act.MouseButton = MouseButtons.None;
+			}
+			c1chart1.Interaction.Actions["Translate"].MouseButton = MouseButtons.Left;
+			c1chart1.Interaction.Actions["Translate"].Modifier = System.Windows.Forms.Keys.None;
+			c1chart1.Interaction.Enabled = true;
+			// Only X from 5 to 15 is shown at first, so there is data beyond both edges to drag
+			// into view. Reset puts back these same limits.
+			c1chart1.ChartArea.AxisX.SetMinMax(5, 15);
+			c1chart1.ChartArea.AxisY.SetMinMax(-1, 1);
+			c1chart1.ChartArea.PlotArea.Boxed = true;
+			c1chart1.Header.Text = "Drag left mouse button to scroll the plot";
+		}
+
+		public override void Unload(C1Chart c1chart1)
+		{
+			// Interaction is turned off when leaving, because the chart is shared and the next
+			// sample would otherwise keep the mouse actions.
+			c1chart1.Interaction.Enabled = false;
+			base.Unload (c1chart1);
+		}
+
+		private void ButtonReset_Clicked(object sender, EventArgs e)
+		{
+			c1chart1.ChartArea.AxisX.SetMinMax(5, 15);
+			c1chart1.ChartArea.AxisY.SetMinMax(-1, 1);
+		}
+	}
+	#endregion
+
+	#region Scale
+	public class Scale : ChartSample
+	{
+		private Control[] _controls;
+		protected override Control[] Controls
+		{
+			get
+			{
+				if (_controls == null)
+				{
+					Button b = new Button();
+					b.Location = new Point(10, 0);
+					b.Width = 60;
+					b.Height = 20;
+					b.FlatStyle = FlatStyle.Flat;
+					b.Text = "Reset";
+					b.Click += new System.EventHandler(this.ButtonReset_Clicked);
+
+					_controls = new Control[]{b};
+				}
+				return _controls;
+			}
+		}
+
+		public override void Load(C1Chart c1chart1)
+		{
+			base.Load (c1chart1);
+			c1chart1.Reset();
+			// This makes 50 points with X from 0 to 49. The first view shows X from 15 to 35, so
+			// zooming out along X reveals more of the data.
+			int LEN = 50;
+			double[] x = new double[LEN], y = new double[LEN];
+			Random rnd = new Random();
+			for (int i = 0; i < LEN; i++)
+			{
+				x[i] = i;
+				y[i] = 2 * (rnd.NextDouble() - 0.5);
+			}
+			ChartDataSeries cds = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
+			cds.LineStyle.Color = Palette.Dark2;
+			cds.LineStyle.Thickness = 2;
+			cds.SymbolStyle.Color = Palette.Light2;
+			cds.SymbolStyle.Shape = SymbolShapeEnum.Box;
+			cds.SymbolStyle.OutlineColor = Palette.Dark2;
+			cds.X.CopyDataIn(x);
+			cds.Y.CopyDataIn(y);
+			c1chart1.ChartGroups[0].ChartType = Chart2DTypeEnum.XYPlot;
+			foreach (C1.Win.C1Chart.Action act in c1chart1.Interaction.Actions)
+			{
+				act.MouseButton = MouseButtons.None;
+			}
+			c1chart1.Interaction.Actions["Scale"].MouseButton = MouseButtons.Left;
+			c1chart1.Interaction.Actions["Scale"].Modifier = System.Windows.Forms.Keys.None;
+			// Scaling is limited to the X axis, so dragging never changes the fixed Y range of -1
+			// to 1.
+			c1chart1.Interaction.Actions["Scale"].Axis = AxisFlagEnum.X;
+			c1chart1.Interaction.Enabled = true;
+			c1chart1.ChartArea.AxisX.SetMinMax(15, 35);
+			c1chart1.ChartArea.AxisY.SetMinMax(-1, 1);
+			c1chart1.ChartArea.PlotArea.Boxed = true;
+			c1chart1.Header.Text = "Drag mouse in vertical direction to scale the plot along x-axis";
+		}
+
+		public override void Unload(C1Chart c1chart1)
+		{
+			c1chart1.Interaction.Enabled = false;
+			base.Unload (c1chart1);
+		}
+
+		private void ButtonReset_Clicked(object sender, EventArgs e)
+		{
+			c1chart1.ChartArea.AxisX.SetMinMax(15, 35);
+			c1chart1.ChartArea.AxisY.SetMinMax(-1, 1);
+		}
+	}
+	#endregion
+}
