@@ -5,7 +5,6 @@ using System.Drawing.Printing;
 
 using C1.C1PrintDocument.DocEngine;
 using C1.C1PrintDocument.DocEngine.Src;
-using C1.C1PrintDocument.DocEngine.Render;
 
 using LanleTo;
 

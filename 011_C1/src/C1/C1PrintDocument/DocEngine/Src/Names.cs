@@ -5,7 +5,6 @@ using System.ComponentModel.Design.Serialization;
 using System.CodeDom;
 using System.CodeDom.Compiler;
 
-using C1.C1PrintDocument.DocEngine.Render;
 using Microsoft.CSharp;
 using Spr = System.ComponentModel.PropertyTabAttribute;
 
