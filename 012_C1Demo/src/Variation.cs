@@ -33,7 +33,8 @@ namespace C1.Demo
 			}
 
 			// Description
-			lst = mi.GetCustomAttributes(typeof(System.ComponentModel.DescriptionAttribute), false);
+			// InstructionsAttribute derives from DescriptionAttribute, so it is left out here.
+			lst = Array.FindAll(mi.GetCustomAttributes(typeof(System.ComponentModel.DescriptionAttribute), false), a => !(a is InstructionsAttribute));
 			if (lst.Length > 0)
 			{
 				System.ComponentModel.DescriptionAttribute dp = lst[0] as System.ComponentModel.DescriptionAttribute;
