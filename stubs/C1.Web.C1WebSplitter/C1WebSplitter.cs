@@ -150,11 +150,11 @@ function C1WebSplitter_Collapse(e, id, panel) {
             Panel1.Attributes["style"] = string.Format("position:absolute;overflow:auto;{0}{1}:0;{2}:{3}px;{4}", across, start, size, distance, Panel1.Collapsed ? "display:none;" : "");
             Panel1.RenderControl(writer);
 
-            writer.Write("<div style=\"position:absolute;{0}{1}:{2}px;{3}:{4}px;background:#ccc;cursor:{5}\" onmousedown=\"return C1WebSplitter_Drag(event, '{6}')\">",
+            writer.Write("<div style=\"position:absolute;{0}{1}:{2}px;{3}:{4}px;background:#ccc;z-index:1;cursor:{5}\" onmousedown=\"return C1WebSplitter_Drag(event, '{6}')\">",
                 across, start, distance, size, BarSize, vertical ? "col-resize" : "row-resize", ClientID);
             for (int panel = 1; panel <= 2; panel++)
                 if ((panel == 1 ? Panel1 : Panel2).Collapsible)
-                    writer.Write("<button type=\"button\" onmousedown=\"C1WebSplitter_Collapse(event, '{0}', {1})\">{2}</button>",
+                    writer.Write("<button type=\"button\" style=\"padding:0;font-size:8px\" onmousedown=\"C1WebSplitter_Collapse(event, '{0}', {1})\">{2}</button>",
                         ClientID, panel, panel == 1 ? (vertical ? "&lt;" : "^") : (vertical ? "&gt;" : "v"));
             writer.Write("</div>");
 
