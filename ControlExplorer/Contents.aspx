@@ -7,7 +7,7 @@
     <style type="text/css">
         body { font-family: Tahoma, sans-serif; font-size: 9pt; margin: 0; }
         .caption { background: #dde4ee; font-weight: bold; padding: 6px; cursor: pointer; }
-        ul { list-style: none; padding-left: 14px; margin: 2px 0; }
+        .demoTree ul { list-style: none; padding-left: 14px; margin: 2px 0; }
         a { color: #000; text-decoration: none; }
     </style>
 </head>

@@ -131,7 +131,6 @@ namespace C1.Web.Command
             set { ViewState["Target"] = value; }
         }
 
-        [PersistenceMode(PersistenceMode.InnerProperty)]
         public C1WebItemStyle ItemStyle { get { return itemStyle; } }
 
         public List<ScriptDef> ClientScripts { get { return clientScripts; } }
