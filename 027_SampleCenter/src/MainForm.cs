@@ -41,7 +41,7 @@ namespace SampleCenter
 			list.SelectedIndexChanged += new EventHandler(List_SelectedIndexChanged);
 
 			strip.Dock = DockStyle.Top;
-			strip.Height = 34;
+			strip.Height = 46;
 			chart.Dock = DockStyle.Fill;
 
 			Controls.AddRange(new Control[] { chart, strip, list, banner });
