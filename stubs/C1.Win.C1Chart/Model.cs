@@ -14,16 +14,16 @@ namespace C1.Win.C1Chart
 	[TypeConverter(typeof(ExpandableObjectConverter))]
 	public class ChartPart
 	{
-		internal readonly C1Chart chart;
-		internal ChartPart(C1Chart chart) { this.chart = chart; }
+		internal readonly ChartModel chart;
+		internal ChartPart(ChartModel chart) { this.chart = chart; }
 		protected void Set<T>(ref T field, T value) { field = value; chart.Changed(); }
 	}
 
 	/// <summary>A list of parts of one chart; adding one repaints it.</summary>
 	public class ChartCollection<T> : List<T>
 	{
-		internal readonly C1Chart chart;
-		internal ChartCollection(C1Chart chart) { this.chart = chart; }
+		internal readonly ChartModel chart;
+		internal ChartCollection(ChartModel chart) { this.chart = chart; }
 		internal T AddNew(T item) { Add(item); chart.Changed(); return item; }
 	}
 
@@ -32,7 +32,7 @@ namespace C1.Win.C1Chart
 	public class ChartLineStyle : ChartPart
 	{
 		Color color; int thickness = 1; LinePatternEnum pattern = LinePatternEnum.Solid;
-		internal ChartLineStyle(C1Chart chart, Color color) : base(chart) { this.color = color; }
+		internal ChartLineStyle(ChartModel chart, Color color) : base(chart) { this.color = color; }
 		public Color Color { get => color; set => Set(ref color, value); }
 		public int Thickness { get => thickness; set => Set(ref thickness, value); }
 		public LinePatternEnum Pattern { get => pattern; set => Set(ref pattern, value); }
@@ -42,14 +42,14 @@ namespace C1.Win.C1Chart
 	public class ChartGridStyle : ChartLineStyle
 	{
 		bool visible;
-		internal ChartGridStyle(C1Chart chart) : base(chart, Color.LightGray) { Pattern = LinePatternEnum.Dash; }
+		internal ChartGridStyle(ChartModel chart) : base(chart, Color.LightGray) { Pattern = LinePatternEnum.Dash; }
 		public bool Visible { get => visible; set => Set(ref visible, value); }
 	}
 
 	public class ChartSymbolStyle : ChartPart
 	{
 		SymbolShapeEnum shape = SymbolShapeEnum.Box; Color color, outlineColor; int size = 5, outlineWidth = 1;
-		internal ChartSymbolStyle(C1Chart chart, Color color) : base(chart) { this.color = outlineColor = color; }
+		internal ChartSymbolStyle(ChartModel chart, Color color) : base(chart) { this.color = outlineColor = color; }
 		public SymbolShapeEnum Shape { get => shape; set => Set(ref shape, value); }
 		public Color Color { get => color; set => Set(ref color, value); }
 		public Color OutlineColor { get => outlineColor; set => Set(ref outlineColor, value); }
@@ -60,7 +60,7 @@ namespace C1.Win.C1Chart
 	public class ChartFillStyle : ChartPart
 	{
 		Color color1, color2; byte alpha = 255; FillTypeEnum fillType; GradientStyleEnum gradientStyle;
-		internal ChartFillStyle(C1Chart chart, Color color1) : base(chart) { this.color1 = color1; }
+		internal ChartFillStyle(ChartModel chart, Color color1) : base(chart) { this.color1 = color1; }
 		public Color Color1 { get => color1; set => Set(ref color1, value); }
 		public Color Color2 { get => color2; set => Set(ref color2, value); }
 		public byte Alpha { get => alpha; set => Set(ref alpha, value); }
@@ -73,14 +73,14 @@ namespace C1.Win.C1Chart
 	public class Rounding : ChartPart
 	{
 		int all;
-		internal Rounding(C1Chart chart) : base(chart) { }
+		internal Rounding(ChartModel chart) : base(chart) { }
 		public int All { get => all; set => Set(ref all, value); }
 	}
 
 	public class Border : ChartPart
 	{
 		BorderStyleEnum borderStyle; Color color; int thickness = 1;
-		internal Border(C1Chart chart) : base(chart) { Rounding = new Rounding(chart); }
+		internal Border(ChartModel chart) : base(chart) { Rounding = new Rounding(chart); }
 		public BorderStyleEnum BorderStyle { get => borderStyle; set => Set(ref borderStyle, value); }
 		public Color Color { get => color; set => Set(ref color, value); }
 		public int Thickness { get => thickness; set => Set(ref thickness, value); }
@@ -91,7 +91,7 @@ namespace C1.Win.C1Chart
 	{
 		Color backColor, backColor2, foreColor = SystemColors.ControlText; Font font = Control.DefaultFont;
 		GradientStyleEnum gradientStyle; AlignImageEnum imageAlignment;
-		internal Style(C1Chart chart) : base(chart) { Border = new Border(chart); }
+		internal Style(ChartModel chart) : base(chart) { Border = new Border(chart); }
 		public Border Border { get; }
 		public Color BackColor { get => backColor; set => Set(ref backColor, value); }
 		public Color BackColor2 { get => backColor2; set => Set(ref backColor2, value); }
@@ -108,7 +108,7 @@ namespace C1.Win.C1Chart
 	public class Title : ChartPart
 	{
 		string text = ""; bool visible = true;
-		internal Title(C1Chart chart) : base(chart) { Style = new Style(chart); }
+		internal Title(ChartModel chart) : base(chart) { Style = new Style(chart); }
 		public string Text { get => text; set => Set(ref text, value); }
 		public bool Visible { get => visible; set => Set(ref visible, value); }
 		public Style Style { get; }
@@ -116,13 +116,13 @@ namespace C1.Win.C1Chart
 
 	public class Legend : Title
 	{
-		internal Legend(C1Chart chart) : base(chart) { Visible = false; }
+		internal Legend(ChartModel chart) : base(chart) { Visible = false; }
 	}
 
 	public class Area : ChartPart
 	{
 		bool inverted;
-		internal Area(C1Chart chart) : base(chart)
+		internal Area(ChartModel chart) : base(chart)
 		{
 			AxisX = new Axis(chart, CompassEnum.South);
 			AxisY = new Axis(chart, CompassEnum.West);
@@ -141,7 +141,7 @@ namespace C1.Win.C1Chart
 	public class Margins : ChartPart
 	{
 		internal int top = 5, left = 5, bottom = 5, right = 5;
-		internal Margins(C1Chart chart) : base(chart) { }
+		internal Margins(ChartModel chart) : base(chart) { }
 		public void SetMargins(int top, int left, int bottom, int right)
 		{
 			this.top = top; this.left = left; this.bottom = bottom; this.right = right;
@@ -154,7 +154,7 @@ namespace C1.Win.C1Chart
 		double min, max = 1, origin = double.NaN; bool autoMin = true, autoMax = true, log, onTop, visible = true;
 		string text = ""; CompassEnum compass; AnnotationMethodEnum annoMethod;
 
-		internal Axis(C1Chart chart, CompassEnum compass) : base(chart)
+		internal Axis(ChartModel chart, CompassEnum compass) : base(chart)
 		{
 			this.compass = compass;
 			GridMajor = new ChartGridStyle(chart);
@@ -273,7 +273,7 @@ namespace C1.Win.C1Chart
 		double min, max, scale = 1, value; bool visible; ContextMenu scaleMenu;
 		ScrollBar bar; Button scaleButton;
 
-		internal AxisScrollBar(C1Chart chart) : base(chart)
+		internal AxisScrollBar(ChartModel chart) : base(chart)
 		{
 			ScaleMenuItems = new SortedList<double, string> { { 1, "100 %" }, { .5, "50 %" }, { .25, "25 %" }, { .1, "10 %" } };
 		}
@@ -294,23 +294,23 @@ namespace C1.Win.C1Chart
 
 		internal double Start(double w) => Math.Max(min, Math.Min(value, max - w));
 
-		/// <summary>Shows the scroll bar (and its scale button) in the chart over r.</summary>
-		internal void Place(Axis axis, Rectangle r)
+		/// <summary>Shows the scroll bar (and its scale button) in the chart's control over r.</summary>
+		internal void Place(Control host, Axis axis, Rectangle r)
 		{
 			if (bar == null || bar is HScrollBar != axis.horizontal)
 			{
-				chart.Controls.Remove(bar);
+				host.Controls.Remove(bar);
 				bar = axis.horizontal ? (ScrollBar)new HScrollBar() : new VScrollBar();
 				bar.Maximum = 1000;
 				bar.Scroll += (s, e) => Value = min + bar.Value / 1000.0 * (max - min);
-				chart.Controls.Add(bar);
+				host.Controls.Add(bar);
 			}
 			bool withButton = (buttons & AxisScrollBarButtonFlags.ScaleButton) != 0;
 			if (withButton && scaleButton == null)
 			{
 				scaleButton = new Button { Text = "%", FlatStyle = FlatStyle.Flat };
 				scaleButton.Click += ShowScaleMenu;
-				chart.Controls.Add(scaleButton);
+				host.Controls.Add(scaleButton);
 			}
 			if (withButton)
 			{
@@ -349,7 +349,7 @@ namespace C1.Win.C1Chart
 	{
 		double numericValue; string text = ""; Color color = SystemColors.ControlText; bool moveable, gridLine; int markerSize = 5;
 		ValueLabelAppearanceEnum appearance;
-		internal ValueLabel(C1Chart chart) : base(chart) { }
+		internal ValueLabel(ChartModel chart) : base(chart) { }
 		public double NumericValue { get => numericValue; set => Set(ref numericValue, value); }
 		public string Text { get => text; set => Set(ref text, value); }
 		public Color Color { get => color; set => Set(ref color, value); }
@@ -362,7 +362,7 @@ namespace C1.Win.C1Chart
 
 	public class ValueLabelsCollection : ChartCollection<ValueLabel>
 	{
-		internal ValueLabelsCollection(C1Chart chart) : base(chart) { }
+		internal ValueLabelsCollection(ChartModel chart) : base(chart) { }
 		public ValueLabel AddNewLabel() => AddNew(new ValueLabel(chart));
 	}
 
@@ -374,7 +374,7 @@ namespace C1.Win.C1Chart
 	{
 		bool boxed; Color backColor;
 		internal Point location; internal Size size;
-		internal PlotArea(C1Chart chart) : base(chart) { View3D = new View3D(chart); AlarmZones = new AlarmZonesCollection(chart); }
+		internal PlotArea(ChartModel chart) : base(chart) { View3D = new View3D(chart); AlarmZones = new AlarmZonesCollection(chart); }
 		public bool Boxed { get => boxed; set => Set(ref boxed, value); }
 		public Color BackColor { get => backColor; set => Set(ref backColor, value); }
 		public View3D View3D { get; }
@@ -388,7 +388,7 @@ namespace C1.Win.C1Chart
 	public class View3D : ChartPart
 	{
 		int depth, rotation, elevation;
-		internal View3D(C1Chart chart) : base(chart) { }
+		internal View3D(ChartModel chart) : base(chart) { }
 		public int Depth { get => depth; set => Set(ref depth, value); }
 		public int Rotation { get => rotation; set => Set(ref rotation, value); }
 		public int Elevation { get => elevation; set => Set(ref elevation, value); }
@@ -402,7 +402,7 @@ namespace C1.Win.C1Chart
 	{
 		string name = ""; Color backColor; AlarmZoneShapeEnum shape; double upper, lower, far, near;
 		bool visible = true, patternVisible; HatchStyle patternStyle; int minHeight, minWidth, groupIndex;
-		internal AlarmZone(C1Chart chart) : base(chart) { PolygonData = new PolygonData(chart); }
+		internal AlarmZone(ChartModel chart) : base(chart) { PolygonData = new PolygonData(chart); }
 		public string Name { get => name; set => Set(ref name, value); }
 		public Color BackColor { get => backColor; set => Set(ref backColor, value); }
 		public AlarmZoneShapeEnum Shape { get => shape; set => Set(ref shape, value); }
@@ -423,7 +423,7 @@ namespace C1.Win.C1Chart
 	public class PolygonData : ChartPart
 	{
 		int seriesIndex; PolygonSourceEnum polygonSource;
-		internal PolygonData(C1Chart chart) : base(chart) { X = new ChartDataArray(chart); Y = new ChartDataArray(chart); PointData = new ChartDataArray(chart); }
+		internal PolygonData(ChartModel chart) : base(chart) { X = new ChartDataArray(chart); Y = new ChartDataArray(chart); PointData = new ChartDataArray(chart); }
 		public int SeriesIndex { get => seriesIndex; set => Set(ref seriesIndex, value); }
 		public PolygonSourceEnum PolygonSource { get => polygonSource; set => Set(ref polygonSource, value); }
 		public ChartDataArray X { get; }
@@ -434,7 +434,7 @@ namespace C1.Win.C1Chart
 
 	public class AlarmZonesCollection : ChartCollection<AlarmZone>
 	{
-		internal AlarmZonesCollection(C1Chart chart) : base(chart) { }
+		internal AlarmZonesCollection(ChartModel chart) : base(chart) { }
 		public AlarmZone AddNewZone() => AddNew(new AlarmZone(chart));
 		public AlarmZone this[string name] => Find(z => z.Name == name);
 		/// <summary>The topmost visible zone under the pixel (x, y), or null.</summary>
@@ -456,7 +456,7 @@ namespace C1.Win.C1Chart
 	public class ChartGroup : ChartPart
 	{
 		Chart2DTypeEnum chartType; bool use3D, stacked, is100Percent;
-		internal ChartGroup(C1Chart chart) : base(chart)
+		internal ChartGroup(ChartModel chart) : base(chart)
 		{
 			ChartData = new ChartData(chart);
 			Pie = new PieProperties(chart);
@@ -504,14 +504,14 @@ namespace C1.Win.C1Chart
 
 	public class ChartGroupsCollection : ChartCollection<ChartGroup>
 	{
-		internal ChartGroupsCollection(C1Chart chart) : base(chart) { }
+		internal ChartGroupsCollection(ChartModel chart) : base(chart) { }
 		public ChartGroup Group0 => this[0];
 	}
 
 	public class Circular : ChartPart
 	{
 		int start;
-		internal Circular(C1Chart chart) : base(chart) { }
+		internal Circular(ChartModel chart) : base(chart) { }
 		/// <summary>The angle, in degrees clockwise from three o'clock, where the first slice starts.</summary>
 		public int Start { get => start; set => Set(ref start, value); }
 	}
@@ -519,7 +519,7 @@ namespace C1.Win.C1Chart
 	public class PieProperties : Circular
 	{
 		int innerRadius;
-		internal PieProperties(C1Chart chart) : base(chart) { }
+		internal PieProperties(ChartModel chart) : base(chart) { }
 		/// <summary>The hole in the middle, in percent of the radius.</summary>
 		public int InnerRadius { get => innerRadius; set => Set(ref innerRadius, value); }
 	}
@@ -527,7 +527,7 @@ namespace C1.Win.C1Chart
 	public class BarProperties : ChartPart
 	{
 		int clusterWidth = 60;
-		internal BarProperties(C1Chart chart) : base(chart) { }
+		internal BarProperties(ChartModel chart) : base(chart) { }
 		/// <summary>The width of a cluster of bars, in percent of the space between two X values.</summary>
 		public int ClusterWidth { get => clusterWidth; set => Set(ref clusterWidth, value); }
 	}
@@ -535,13 +535,13 @@ namespace C1.Win.C1Chart
 	public class RadarProperties : ChartPart
 	{
 		bool filled;
-		internal RadarProperties(C1Chart chart) : base(chart) { }
+		internal RadarProperties(ChartModel chart) : base(chart) { }
 		public bool Filled { get => filled; set => Set(ref filled, value); }
 	}
 
 	public class ChartData : ChartPart
 	{
-		internal ChartData(C1Chart chart) : base(chart)
+		internal ChartData(ChartModel chart) : base(chart)
 		{
 			SeriesList = new ChartDataSeriesCollection(chart);
 			PointStylesList = new PointStylesCollection(chart);
@@ -557,7 +557,7 @@ namespace C1.Win.C1Chart
 
 	public class ChartDataSeriesCollection : ChartCollection<ChartDataSeries>
 	{
-		internal ChartDataSeriesCollection(C1Chart chart) : base(chart) { }
+		internal ChartDataSeriesCollection(ChartModel chart) : base(chart) { }
 		public ChartDataSeries AddNewSeries() => AddNew(new ChartDataSeries(chart, Count));
 	}
 
@@ -566,7 +566,7 @@ namespace C1.Win.C1Chart
 		static readonly Color[] colors = { Color.RoyalBlue, Color.Crimson, Color.SeaGreen, Color.DarkOrange, Color.MediumPurple, Color.Teal };
 		string label, tooltipText = ""; bool autoEnumerate; int offset;
 
-		internal ChartDataSeries(C1Chart chart, int index) : base(chart)
+		internal ChartDataSeries(ChartModel chart, int index) : base(chart)
 		{
 			Color c = colors[index % colors.Length];
 			label = "Series " + (index + 1);
@@ -606,7 +606,7 @@ namespace C1.Win.C1Chart
 	public class ChartDataArray : ChartPart
 	{
 		internal Array data = new double[0]; string dataField = "";
-		internal ChartDataArray(C1Chart chart) : base(chart) { }
+		internal ChartDataArray(ChartModel chart) : base(chart) { }
 
 		/// <summary>Copies in an array of numbers, strings (plotted at their indexes) or PointF.</summary>
 		public void CopyDataIn(object array) { data = (Array)((Array)array).Clone(); chart.Changed(); }
@@ -637,7 +637,7 @@ namespace C1.Win.C1Chart
 	public class PointStyle : ChartPart
 	{
 		PointStyleSelectionEnum selection; int seriesIndex = -1, pointIndex = -1; string label = ""; bool legendEntry;
-		internal PointStyle(C1Chart chart) : base(chart)
+		internal PointStyle(ChartModel chart) : base(chart)
 		{
 			SymbolStyle = new ChartSymbolStyle(chart, Color.Empty);
 			LineStyle = new ChartLineStyle(chart, Color.Empty);
@@ -671,7 +671,7 @@ namespace C1.Win.C1Chart
 
 	public class PointStylesCollection : ChartCollection<PointStyle>
 	{
-		internal PointStylesCollection(C1Chart chart) : base(chart) { }
+		internal PointStylesCollection(ChartModel chart) : base(chart) { }
 		public PointStyle AddNewPointStyle() => AddNew(new PointStyle(chart));
 	}
 
@@ -679,7 +679,7 @@ namespace C1.Win.C1Chart
 	public class Highlight : ChartPart
 	{
 		PlotElementEnum plotElement; HighlightActivationEnum activation; DataAppearanceEnum appearance;
-		internal Highlight(C1Chart chart) : base(chart)
+		internal Highlight(ChartModel chart) : base(chart)
 		{
 			LineStyle = new ChartLineStyle(chart, Color.Red) { Thickness = 2 };
 			FillStyle = new ChartFillStyle(chart, Color.Yellow);
@@ -700,7 +700,7 @@ namespace C1.Win.C1Chart
 	public class Interaction : ChartPart
 	{
 		bool enabled;
-		internal Interaction(C1Chart chart) : base(chart)
+		internal Interaction(ChartModel chart) : base(chart)
 		{
 			Actions = new ActionsCollection(chart)
 			{
@@ -719,7 +719,7 @@ namespace C1.Win.C1Chart
 	public class Action : ChartPart
 	{
 		MouseButtons mouseButton; Keys modifier; AxisFlagEnum axis = AxisFlagEnum.X | AxisFlagEnum.Y;
-		internal Action(C1Chart chart, string name, MouseButtons button, Keys modifier) : base(chart)
+		internal Action(ChartModel chart, string name, MouseButtons button, Keys modifier) : base(chart)
 		{
 			Name = name; mouseButton = button; this.modifier = modifier;
 		}
@@ -732,14 +732,14 @@ namespace C1.Win.C1Chart
 
 	public class ActionsCollection : ChartCollection<Action>
 	{
-		internal ActionsCollection(C1Chart chart) : base(chart) { }
+		internal ActionsCollection(ChartModel chart) : base(chart) { }
 		public Action this[string name] => Find(a => a.Name == name);
 	}
 
 	public class ChartToolTip : ChartPart
 	{
 		bool enabled;
-		internal ChartToolTip(C1Chart chart) : base(chart) { }
+		internal ChartToolTip(ChartModel chart) : base(chart) { }
 		/// <summary>Whether a point under the mouse shows its series' TooltipText.</summary>
 		public bool Enabled { get => enabled; set => Set(ref enabled, value); }
 	}
