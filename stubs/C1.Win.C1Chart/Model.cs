@@ -90,15 +90,24 @@ namespace C1.Win.C1Chart
 	public class Style : ChartPart
 	{
 		Color backColor, backColor2, foreColor = SystemColors.ControlText; Font font = Control.DefaultFont;
-		GradientStyleEnum gradientStyle; AlignImageEnum imageAlignment;
+		GradientStyleEnum gradientStyle; AlignImageEnum imageAlignment; bool opaque;
 		internal Style(ChartModel chart) : base(chart) { Border = new Border(chart); }
-		public Border Border { get; }
+		public Border Border { get; private set; }
 		public Color BackColor { get => backColor; set => Set(ref backColor, value); }
 		public Color BackColor2 { get => backColor2; set => Set(ref backColor2, value); }
 		public Color ForeColor { get => foreColor; set => Set(ref foreColor, value); }
 		public Font Font { get => font; set => Set(ref font, value); }
 		public GradientStyleEnum GradientStyle { get => gradientStyle; set => Set(ref gradientStyle, value); }
 		public AlignImageEnum ImageAlignment { get => imageAlignment; set => Set(ref imageAlignment, value); }
+		/// <summary>Whether a label's box is filled with BackColor.</summary>
+		public bool Opaque { get => opaque; set => Set(ref opaque, value); }
+
+		internal Style Copy()
+		{
+			Style copy = (Style)MemberwiseClone();
+			copy.Border = new Border(chart) { BorderStyle = Border.BorderStyle, Color = Border.Color, Thickness = Border.Thickness };
+			return copy;
+		}
 	}
 
 	#endregion
@@ -107,9 +116,11 @@ namespace C1.Win.C1Chart
 
 	public class Title : ChartPart
 	{
-		string text = ""; bool visible = true;
+		string text = ""; bool visible = true; Image image;
 		internal Title(ChartModel chart) : base(chart) { Style = new Style(chart); }
 		public string Text { get => text; set => Set(ref text, value); }
+		/// <summary>Drawn before the text.</summary>
+		public Image Image { get => image; set => Set(ref image, value); }
 		public bool Visible { get => visible; set => Set(ref visible, value); }
 		public Style Style { get; }
 	}
@@ -126,12 +137,15 @@ namespace C1.Win.C1Chart
 		{
 			AxisX = new Axis(chart, CompassEnum.South);
 			AxisY = new Axis(chart, CompassEnum.West);
+			AxisY2 = new Axis(chart, CompassEnum.East) { Visible = false };
 			PlotArea = new PlotArea(chart);
 			Style = new Style(chart);
 			Margins = new Margins(chart);
 		}
 		public Axis AxisX { get; }
 		public Axis AxisY { get; }
+		/// <summary>The scale of the second chart group.</summary>
+		public Axis AxisY2 { get; }
 		public PlotArea PlotArea { get; }
 		public Style Style { get; }
 		public Margins Margins { get; }
@@ -152,7 +166,7 @@ namespace C1.Win.C1Chart
 	public class Axis : ChartPart
 	{
 		double min, max = 1, origin = double.NaN; bool autoMin = true, autoMax = true, log, onTop, visible = true;
-		string text = ""; CompassEnum compass; AnnotationMethodEnum annoMethod;
+		string text = ""; CompassEnum compass; AnnotationMethodEnum annoMethod; int annotationRotation;
 
 		internal Axis(ChartModel chart, CompassEnum compass) : base(chart)
 		{
@@ -177,6 +191,8 @@ namespace C1.Win.C1Chart
 		public string Text { get => text; set => Set(ref text, value); }
 		public CompassEnum Compass { get => compass; set => Set(ref compass, value); }
 		public AnnotationMethodEnum AnnoMethod { get => annoMethod; set => Set(ref annoMethod, value); }
+		/// <summary>The angle, in degrees counterclockwise, that the annotations are turned by.</summary>
+		public int AnnotationRotation { get => annotationRotation; set => Set(ref annotationRotation, value); }
 		public ChartGridStyle GridMajor { get; }
 		public ChartGridStyle GridMinor { get; }
 		public AxisScrollBar ScrollBar { get; }
@@ -455,7 +471,7 @@ namespace C1.Win.C1Chart
 
 	public class ChartGroup : ChartPart
 	{
-		Chart2DTypeEnum chartType; bool use3D, stacked, is100Percent;
+		Chart2DTypeEnum chartType; bool use3D, stacked, is100Percent, visible = true;
 		internal ChartGroup(ChartModel chart) : base(chart)
 		{
 			ChartData = new ChartData(chart);
@@ -470,6 +486,8 @@ namespace C1.Win.C1Chart
 		public bool Use3D { get => use3D; set => Set(ref use3D, value); }
 		public bool Stacked { get => stacked; set => Set(ref stacked, value); }
 		public bool Is100Percent { get => is100Percent; set => Set(ref is100Percent, value); }
+		/// <summary>Whether the group is drawn (the second one on AxisY2).</summary>
+		public bool Visible { get => visible; set => Set(ref visible, value); }
 		public PieProperties Pie { get; }
 		public BarProperties Bar { get; }
 		public RadarProperties Radar { get; }
@@ -506,6 +524,7 @@ namespace C1.Win.C1Chart
 	{
 		internal ChartGroupsCollection(ChartModel chart) : base(chart) { }
 		public ChartGroup Group0 => this[0];
+		public ChartGroup Group1 => this[1];
 	}
 
 	public class Circular : ChartPart
@@ -526,8 +545,10 @@ namespace C1.Win.C1Chart
 
 	public class BarProperties : ChartPart
 	{
-		int clusterWidth = 60;
+		int clusterWidth = 60; BarAppearanceEnum appearance;
 		internal BarProperties(ChartModel chart) : base(chart) { }
+		/// <summary>Cone and Pyramid bars taper to their stack's top (seen flat, both are triangles); a Cylinder is seen as a bar.</summary>
+		public BarAppearanceEnum Appearance { get => appearance; set => Set(ref appearance, value); }
 		/// <summary>The width of a cluster of bars, in percent of the space between two X values.</summary>
 		public int ClusterWidth { get => clusterWidth; set => Set(ref clusterWidth, value); }
 	}
@@ -558,13 +579,14 @@ namespace C1.Win.C1Chart
 	public class ChartDataSeriesCollection : ChartCollection<ChartDataSeries>
 	{
 		internal ChartDataSeriesCollection(ChartModel chart) : base(chart) { }
-		public ChartDataSeries AddNewSeries() => AddNew(new ChartDataSeries(chart, Count));
+		/// <summary>A new series, its colours following those of the earlier groups' series.</summary>
+		public ChartDataSeries AddNewSeries() => AddNew(new ChartDataSeries(chart, chart.ChartGroups.TakeWhile(g => g.ChartData.SeriesList != this).Sum(g => g.ChartData.SeriesList.Count) + Count));
 	}
 
 	public class ChartDataSeries : ChartPart
 	{
 		static readonly Color[] colors = { Color.RoyalBlue, Color.Crimson, Color.SeaGreen, Color.DarkOrange, Color.MediumPurple, Color.Teal };
-		string label, tooltipText = ""; bool autoEnumerate; int offset;
+		string label, tooltipText = ""; bool autoEnumerate; int offset; FitTypeEnum fitType;
 
 		internal ChartDataSeries(ChartModel chart, int index) : base(chart)
 		{
@@ -574,7 +596,10 @@ namespace C1.Win.C1Chart
 			SymbolStyle = new ChartSymbolStyle(chart, c);
 			FillStyle = new ChartFillStyle(chart, Color.Empty);
 			X = new ChartDataArray(chart);
-			Y = new ChartDataArray(chart);
+			Y = new ChartDataArray(chart) { values = true };
+			Y1 = new ChartDataArray(chart) { values = true };
+			Y2 = new ChartDataArray(chart) { values = true };
+			Y3 = new ChartDataArray(chart) { values = true };
 		}
 
 		public string Label { get => label; set => Set(ref label, value); }
@@ -584,6 +609,12 @@ namespace C1.Win.C1Chart
 		public ChartFillStyle FillStyle { get; }
 		public ChartDataArray X { get; }
 		public ChartDataArray Y { get; }
+		/// <summary>The low (Y1), open (Y2) and close (Y3) values of the Hi-Lo types; Y is the high.</summary>
+		public ChartDataArray Y1 { get; }
+		public ChartDataArray Y2 { get; }
+		public ChartDataArray Y3 { get; }
+		/// <summary>How a line joins the points: straight, a spline through them, or Bezier curves that they steer.</summary>
+		public FitTypeEnum FitType { get => fitType; set => Set(ref fitType, value); }
 		/// <summary>Whether the X values are the point indexes 0, 1, 2... (also where X holds no data).</summary>
 		public bool AutoEnumerate { get => autoEnumerate; set => Set(ref autoEnumerate, value); }
 		/// <summary>How far, in pixels, the series' pie slices are pulled out.</summary>
@@ -605,7 +636,7 @@ namespace C1.Win.C1Chart
 	/// <summary>The values of one coordinate of a series: copied in, or bound to a column of the chart's DataSource.</summary>
 	public class ChartDataArray : ChartPart
 	{
-		internal Array data = new double[0]; string dataField = "";
+		internal Array data = new double[0]; string dataField = ""; internal bool values;
 		internal ChartDataArray(ChartModel chart) : base(chart) { }
 
 		/// <summary>Copies in an array of numbers, strings (plotted at their indexes) or PointF.</summary>
@@ -617,17 +648,17 @@ namespace C1.Win.C1Chart
 		internal int Length => data.Length;
 		internal double Value(int i) { object v = data.GetValue(i); return v is string ? i : Convert.ToDouble(v); }
 
-		/// <summary>Takes the DataField column of the chart's DataSource (a DataTable or DataView), row by row.</summary>
+		/// <summary>Takes the DataField column of the chart's DataSource (a DataTable or DataView), row by row; text stays text, but for the values (Y to Y3), which read it as numbers.</summary>
 		internal void Bind()
 		{
 			DataView view = chart.DataSource as DataView ?? (chart.DataSource as DataTable)?.DefaultView;
 			if (view == null || string.IsNullOrEmpty(dataField)) return;
-			bool text = view.Table.Columns[dataField].DataType == typeof(string);
+			bool text = view.Table.Columns[dataField].DataType == typeof(string) && !values;
 			data = text ? (Array)new string[view.Count] : new double[view.Count];
 			for (int i = 0; i < view.Count; i++)
 			{
 				object v = view[i][dataField];
-				data.SetValue(text ? v.ToString() : v is DBNull ? double.NaN : Convert.ToDouble(v), i);
+				data.SetValue(text ? v.ToString() : v is DBNull ? double.NaN : Convert.ToDouble(v, System.Globalization.CultureInfo.InvariantCulture), i);
 			}
 			chart.Changed();
 		}
@@ -691,6 +722,61 @@ namespace C1.Win.C1Chart
 		public ChartLineStyle LineStyle { get; }
 		public ChartFillStyle FillStyle { get; }
 		public ChartSymbolStyle SymbolStyle { get; }
+	}
+
+	#endregion
+
+	#region Labels
+
+	/// <summary>The chart's labels; each new one starts with DefaultLabelStyle's settings.</summary>
+	public class ChartLabels : ChartPart
+	{
+		internal ChartLabels(ChartModel chart) : base(chart)
+		{
+			DefaultLabelStyle = new Style(chart);
+			LabelsCollection = new LabelsCollection(chart);
+		}
+		public Style DefaultLabelStyle { get; }
+		public LabelsCollection LabelsCollection { get; }
+	}
+
+	public class LabelsCollection : ChartCollection<Label>
+	{
+		internal LabelsCollection(ChartModel chart) : base(chart) { }
+		public Label AddNewLabel() => AddNew(new Label(chart));
+	}
+
+	/// <summary>A text (and image) attached to a data point: Offset pixels to its Compass side, joined to it by a line where Connected.</summary>
+	public class Label : ChartPart
+	{
+		string text = ""; LabelCompassEnum compass; int offset; bool connected, visible; AttachMethodEnum attachMethod; Image image; Size size;
+		internal Label(ChartModel chart) : base(chart)
+		{
+			Style = chart.ChartLabels.DefaultLabelStyle.Copy();
+			AttachMethodData = new AttachMethodData(chart);
+		}
+		public string Text { get => text; set => Set(ref text, value); }
+		public LabelCompassEnum Compass { get => compass; set => Set(ref compass, value); }
+		public int Offset { get => offset; set => Set(ref offset, value); }
+		public bool Connected { get => connected; set => Set(ref connected, value); }
+		public bool Visible { get => visible; set => Set(ref visible, value); }
+		public AttachMethodEnum AttachMethod { get => attachMethod; set => Set(ref attachMethod, value); }
+		public AttachMethodData AttachMethodData { get; }
+		/// <summary>Drawn above the text.</summary>
+		public Image Image { get => image; set => Set(ref image, value); }
+		/// <summary>The box's size; empty fits the text (and image).</summary>
+		public Size Size { get => size; set => Set(ref size, value); }
+		public Style Style { get; }
+	}
+
+	/// <summary>The data point a label is attached to.</summary>
+	public class AttachMethodData : ChartPart
+	{
+		int groupIndex, seriesIndex, pointIndex;
+		internal AttachMethodData(ChartModel chart) : base(chart) { }
+		public int GroupIndex { get => groupIndex; set => Set(ref groupIndex, value); }
+		public int SeriesIndex { get => seriesIndex; set => Set(ref seriesIndex, value); }
+		public int PointIndex { get => pointIndex; set => Set(ref pointIndex, value); }
 	}
 
 	#endregion
@@ -767,13 +853,17 @@ namespace C1.Win.C1Chart
 		public bool Selected { get; set; }
 	}
 
-	public enum Chart2DTypeEnum { XYPlot, XY, Scatter, Bar, Pie, Area, Radar, Step }
-	public enum SymbolShapeEnum { None, Box, Dia }
+	public enum Chart2DTypeEnum { XYPlot, XY, Scatter, Bar, Pie, Area, Radar, Step, HiLo, HiLoOpenClose, Candle }
+	public enum SymbolShapeEnum { None, Box, Dia, Dot, Diamond, Tri }
 	public enum LinePatternEnum { Solid, Dash, None }
 	public enum FillTypeEnum { Solid, Gradient }
 	public enum GradientStyleEnum { None, RightToLeft, UpDiagonal, ElipticalGlow }
-	public enum BorderStyleEnum { None, Solid, Inset, GradientInset }
-	public enum AlignImageEnum { StretchBestFit }
+	public enum BorderStyleEnum { None, Solid, Inset, GradientInset, Empty }
+	public enum AlignImageEnum { StretchBestFit, Top }
+	public enum FitTypeEnum { Line, Spline, Beziers }
+	public enum BarAppearanceEnum { Normal, Cylinder, Cone, Pyramid }
+	public enum LabelCompassEnum { East }
+	public enum AttachMethodEnum { DataIndex }
 	public enum CompassEnum { North, South, East, West }
 	public enum AnnotationMethodEnum { Values, ValueLabels, Mixed }
 	public enum ValueLabelAppearanceEnum { Label, Box }

@@ -48,7 +48,11 @@ public class ShellTests
             Assert.True(demo != null, url + " is not in PritaDex.xml");
             string code = File.ReadAllText(page + ".cs");
             foreach (XElement variation in demo.Elements("variation"))
-                Assert.Matches("\\[DisplayName\\(\"" + Regex.Escape((string)variation.Attribute("name")) + "\"\\)\\s*\\]\\s*public void " + (string)variation.Attribute("method") + "\\(\\)", code);
+            {
+                string name = (string)variation.Attribute("name"), method = (string)variation.Attribute("method");
+                // A method without a DisplayName is listed under its own name.
+                Assert.Matches("(\\[DisplayName\\(\"" + Regex.Escape(name) + "\"\\)\\s*\\]\\s*" + (name == method ? "|(?<!\\[DisplayName\\(\"[^\"]*\"\\)\\s*\\]\\s*)" : "") + ")public void " + method + "\\(\\)", code);
+            }
         }
     }
 
