@@ -4,6 +4,7 @@ using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
+using System.Linq;
 using System.Web;
 using System.Web.UI;
 using System.Web.UI.WebControls;
@@ -179,6 +180,20 @@ namespace C1.Web.Command
         {
             Html.RenderItems(writer, items, id, visible, HtmlTextWriterTag.Div, HtmlTextWriterTag.Div);
         }
+
+        /// <summary>Keeps the items that GroupPopulate added (type, text, link, image) for later post backs.</summary>
+        internal void KeepItems()
+        {
+            ViewState["Populated"] = items.SelectMany(item => new[] { item.GetType().FullName, item.Text, item.NavigateUrl, item.ItemStyle.ImageUrl }).ToArray();
+        }
+
+        protected override void LoadViewState(object savedState)
+        {
+            base.LoadViewState(savedState);
+            string[] kept = (string[])ViewState["Populated"] ?? new string[0];
+            for (int i = 0; i < kept.Length; i += 4)
+                items.Add((C1WebCustomItem)Activator.CreateInstance(typeof(C1WebCustomItem).Assembly.GetType(kept[i]), kept[i + 1], kept[i + 2], kept[i + 3]));
+        }
     }
 
     /// <summary>An item that holds controls.</summary>
@@ -208,10 +223,14 @@ namespace C1.Web.Command
 
     public delegate void C1WebGroupEventHandler(object sender, C1WebGroupEventArgs e);
 
-    /// <summary>The base of the tab strip and the topic bar: a control made of groups.</summary>
+    /// <summary>
+    /// The base of the tab strip and the topic bar: a control made of groups. Opening a group that
+    /// has no items posts back and raises GroupPopulate when the page handles that event.
+    /// </summary>
     [ParseChildren(true, "Groups")]
     public abstract class C1WebGroupControl : WebControl
     {
+        static readonly object GroupPopulateEvent = new object();
         readonly C1WebCollection<C1WebCustomGroup> groups;
 
         protected C1WebGroupControl()
@@ -222,6 +241,27 @@ namespace C1.Web.Command
 
         [PersistenceMode(PersistenceMode.InnerDefaultProperty)]
         public C1WebCollection<C1WebCustomGroup> Groups { get { return groups; } }
+
+        public event C1WebGroupEventHandler GroupPopulate
+        {
+            add { Events.AddHandler(GroupPopulateEvent, value); }
+            remove { Events.RemoveHandler(GroupPopulateEvent, value); }
+        }
+
+        /// <summary>What opening a group runs: a post back to populate it, else the given script.</summary>
+        protected string OpenScript(int index, string script)
+        {
+            return Groups[index].Items.Count == 0 && Events[GroupPopulateEvent] != null ? Page.ClientScript.GetPostBackEventReference(this, index.ToString()) : script;
+        }
+
+        protected void Populate(C1WebCustomGroup group)
+        {
+            C1WebGroupEventHandler handler = (C1WebGroupEventHandler)Events[GroupPopulateEvent];
+            if (group.Items.Count > 0 || handler == null)
+                return;
+            handler(this, new C1WebGroupEventArgs(group));
+            group.KeepItems();
+        }
 
         protected override void OnPreRender(EventArgs e)
         {
@@ -281,6 +321,7 @@ namespace C1.Web.Command
         public void RaisePostBackEvent(string eventArgument)
         {
             SelectedIndex = int.Parse(eventArgument);
+            Populate(Groups[SelectedIndex]);
             C1WebGroupEventHandler handler = (C1WebGroupEventHandler)Events[TabChangedEvent];
             if (handler != null)
                 handler(this, new C1WebGroupEventArgs(Groups[SelectedIndex]));
@@ -296,7 +337,7 @@ namespace C1.Web.Command
                 for (int j = 0; j < Groups.Count; j++)
                     script += string.Format("C1WebCommand_Show('{0}_{1}', {2});", ClientID, j, i == j ? "true" : "false");
                 writer.AddAttribute(HtmlTextWriterAttribute.Href, "javascript:void(0)");
-                writer.AddAttribute(HtmlTextWriterAttribute.Onclick, postBack ? Page.ClientScript.GetPostBackEventReference(this, i.ToString()) : script);
+                writer.AddAttribute(HtmlTextWriterAttribute.Onclick, postBack ? Page.ClientScript.GetPostBackEventReference(this, i.ToString()) : OpenScript(i, script));
                 writer.RenderBeginTag(HtmlTextWriterTag.A);
                 Html.RenderCaption(writer, this, group.Text, i == SelectedIndex ? group.ActiveHeaderStyle : group.InactiveHeaderStyle);
                 writer.RenderEndTag();
@@ -334,15 +375,20 @@ namespace C1.Web.Command
     }
 
     /// <summary>Groups one under another, each caption showing or hiding its items.</summary>
-    public class C1WebTopicBar : C1WebGroupControl
+    public class C1WebTopicBar : C1WebGroupControl, IPostBackEventHandler
     {
+        public void RaisePostBackEvent(string eventArgument)
+        {
+            Populate(Groups[int.Parse(eventArgument)]);
+        }
+
         protected override void RenderContents(HtmlTextWriter writer)
         {
             for (int i = 0; i < Groups.Count; i++)
             {
                 C1WebTopicBarGroup group = (C1WebTopicBarGroup)Groups[i];
                 string id = ClientID + "_" + i;
-                writer.AddAttribute(HtmlTextWriterAttribute.Onclick, string.Format("C1WebCommand_Show('{0}')", id));
+                writer.AddAttribute(HtmlTextWriterAttribute.Onclick, OpenScript(i, string.Format("C1WebCommand_Show('{0}')", id)));
                 if (!group.CaptionImageHeight.IsEmpty)
                     writer.AddStyleAttribute(HtmlTextWriterStyle.Height, group.CaptionImageHeight.ToString());
                 writer.AddAttribute(HtmlTextWriterAttribute.Class, "caption");

@@ -10,6 +10,15 @@ public partial class WebForms_C1WebTabStrip_Dynamic : C1WebPage
 	{
 
 	}
+
+	protected void C1WebTabStrip1_GroupPopulate(object sender, C1WebGroupEventArgs e)
+	{
+		if (e.Group.Text == "Forums")
+			PopulateForums(e.Group);
+		else
+			PopulatePrivateFolders(e.Group);
+	}
+
 	/// <summary>
 	/// Items are appended, not replaced, so running this twice on one group lists every folder
 	/// twice; tabs appear in the order added.

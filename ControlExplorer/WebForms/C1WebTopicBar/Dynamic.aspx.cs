@@ -10,6 +10,14 @@ public partial class WebForms_C1WebTopicBar_Dynamic : C1WebPage
     {
     }
 
+    protected void C1WebTopicBar1_GroupPopulate(object sender, C1WebGroupEventArgs e)
+    {
+        if (e.Group.Text == "Forums")
+            PopulateForums(e.Group);
+        else
+            PopulatePrivateFolders(e.Group);
+    }
+
     /// <summary>
     /// Adds the four mail folder entries to the given group. Calling it again on the same group
     /// adds a second set of entries, since nothing here clears or checks Items first.
