@@ -51,7 +51,7 @@ namespace C1.Web.C1Input
         public bool LoadPostData(string postDataKey, NameValueCollection postCollection)
         {
             string posted = postCollection[postDataKey];
-            if (posted == null || posted == Text)
+            if (posted == Text)
                 return false;
             Text = posted;
             return true;

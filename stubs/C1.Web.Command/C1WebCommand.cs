@@ -3,6 +3,7 @@
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
+using System.Collections.Specialized;
 using System.ComponentModel;
 using System.Linq;
 using System.Web;
@@ -300,9 +301,10 @@ namespace C1.Web.Command
 
     /// <summary>
     /// Tabs: a header per group, the chosen group's items below. Choosing a tab switches on the
-    /// client, or posts back and raises TabChanged when the page handles that event.
+    /// client, or posts back and raises TabChanged when the page handles that event. A hidden field
+    /// brings the chosen tab back on any post back.
     /// </summary>
-    public class C1WebTabStrip : C1WebGroupControl, IPostBackEventHandler
+    public class C1WebTabStrip : C1WebGroupControl, IPostBackEventHandler, IPostBackDataHandler
     {
         static readonly object TabChangedEvent = new object();
 
@@ -327,6 +329,22 @@ namespace C1.Web.Command
                 handler(this, new C1WebGroupEventArgs(Groups[SelectedIndex]));
         }
 
+        public bool LoadPostData(string postDataKey, NameValueCollection postCollection)
+        {
+            SelectedIndex = int.Parse(postCollection[postDataKey]);
+            return false;
+        }
+
+        public void RaisePostDataChangedEvent()
+        {
+        }
+
+        protected override void OnPreRender(EventArgs e)
+        {
+            base.OnPreRender(e);
+            Page.ClientScript.RegisterHiddenField(UniqueID, SelectedIndex.ToString());
+        }
+
         protected override void RenderContents(HtmlTextWriter writer)
         {
             bool postBack = Events[TabChangedEvent] != null;
@@ -336,6 +354,7 @@ namespace C1.Web.Command
                 string script = "";
                 for (int j = 0; j < Groups.Count; j++)
                     script += string.Format("C1WebCommand_Show('{0}_{1}', {2});", ClientID, j, i == j ? "true" : "false");
+                script += string.Format("document.getElementById('{0}').value = {1};", UniqueID, i);
                 writer.AddAttribute(HtmlTextWriterAttribute.Href, "javascript:void(0)");
                 writer.AddAttribute(HtmlTextWriterAttribute.Onclick, postBack ? Page.ClientScript.GetPostBackEventReference(this, i.ToString()) : OpenScript(i, script));
                 writer.RenderBeginTag(HtmlTextWriterTag.A);

@@ -79,4 +79,13 @@ public class InputAndDynamicTests
         Assert.Contains(">Music<", html);
         Assert.Single(Regex.Matches(html, ">Inbox<"));
     }
+
+    [Fact]
+    public void TabStripKeepsTheTabChosenInTheBrowserOnOtherPostBacks()
+    {
+        const string page = "WebForms/C1WebTabStrip/Dynamic.aspx";
+        string html = site.PostBack(page, site.Get(page), "__EVENTTARGET", Prefix + "C1WebTabStrip1", "__EVENTARGUMENT", "1");
+        html = site.PostBack(page, html, Prefix + "C1WebTabStrip1", "0", "__EVENTTARGET", Prefix + "Calendar1", "__EVENTARGUMENT", "9840");
+        Assert.Contains("<div id=\"ctl00_ContentPlaceHolder1_C1WebTabStrip1_0\">", html);
+    }
 }
