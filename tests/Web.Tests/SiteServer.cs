@@ -23,12 +23,15 @@ public sealed class SiteServer : IDisposable
 
     public SiteServer() : this(false) { }
 
-    internal SiteServer(bool winFormsHost)
+    /// <summary>leftOut: a line of web.config that the copy goes without.</summary>
+    internal SiteServer(bool winFormsHost, string leftOut = null)
     {
         Copy(Path.Combine(Root, "ControlExplorer"), Site);
         Copy(Path.Combine(Root, "tests/Web.Tests/Pages"), Path.Combine(Site, "WebForms/Tests"));
         string config = Path.Combine(Site, "web.config");
         File.WriteAllText(config, File.ReadAllText(config).Replace("\"WinFormsHost\" value=\"false\"", "\"WinFormsHost\" value=\"" + (winFormsHost ? "true" : "false") + "\""));
+        if (leftOut != null)
+            File.WriteAllText(config, File.ReadAllText(config).Replace(leftOut, ""));
 
         TcpListener free = new TcpListener(IPAddress.Loopback, 0);
         free.Start();
