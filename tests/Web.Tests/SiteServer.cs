@@ -28,6 +28,8 @@ public sealed class SiteServer : IDisposable
     {
         Copy(Path.Combine(Root, "ControlExplorer"), Site);
         Copy(Path.Combine(Root, "tests/Web.Tests/Pages"), Path.Combine(Site, "WebForms/Tests"));
+        // The site makes its database anew from App_Data/Northwind.sql.
+        File.Delete(Path.Combine(Site, "App_Data/Northwind.db"));
         string config = Path.Combine(Site, "web.config");
         File.WriteAllText(config, File.ReadAllText(config).Replace("\"WinFormsHost\" value=\"false\"", "\"WinFormsHost\" value=\"" + (winFormsHost ? "true" : "false") + "\""));
         if (leftOut != null)
