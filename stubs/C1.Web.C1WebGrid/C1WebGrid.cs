@@ -220,13 +220,13 @@ namespace C1.Web.C1WebGrid
         public C1ScrollBar HScrollBar { get; set; }
         public C1ScrollBar VScrollBar { get; set; }
 
-        public int CurrentPageIndex
+        int CurrentPageIndex
         {
             get { return (int?)ViewState["CurrentPageIndex"] ?? 0; }
             set { ViewState["CurrentPageIndex"] = value; }
         }
 
-        public int EditItemIndex
+        int EditItemIndex
         {
             get { return (int?)ViewState["EditItemIndex"] ?? -1; }
             set { ViewState["EditItemIndex"] = value; }
