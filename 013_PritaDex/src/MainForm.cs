@@ -49,7 +49,6 @@ namespace PritaDex
 			}
 			tree.AfterSelect += new TreeViewEventHandler(tree_AfterSelect);
 
-			browser.Name = "browser";
 			browser.Dock = DockStyle.Fill;
 			tabs.Dock = DockStyle.Fill;
 			description = AddTab("Description");
