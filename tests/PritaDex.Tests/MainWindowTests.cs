@@ -78,10 +78,11 @@ public class MainWindowTests
 				Thread.Sleep(100);
 			Form form = Application.OpenForms[0];
 			TreeView tree = (TreeView)form.Controls.Find("tree", true)[0];
-			TreeNode demo = null;
+			TreeNode product = null, demo = null;
 			form.Invoke((MethodInvoker)delegate
 			{
-				demo = tree.Nodes[0].Nodes[2].Nodes[2];
+				product = tree.Nodes.Cast<TreeNode>().First(n => n.Text == "WebSplitter for ASP.NET");
+				demo = product.Nodes[2].Nodes[2];
 				tree.SelectedNode = demo.Nodes[0];
 			});
 			string[] shown = null;
@@ -91,7 +92,7 @@ public class MainWindowTests
 				form.Invoke((MethodInvoker)delegate
 				{
 					shown = new string[] {
-						string.Join("|", tree.Nodes[0].Nodes.Cast<TreeNode>().Select(n => n.Text)) + " " + string.Join("|", demo.Nodes.Cast<TreeNode>().Select(n => n.Text)),
+						string.Join("|", product.Nodes.Cast<TreeNode>().Select(n => n.Text)) + " " + string.Join("|", demo.Nodes.Cast<TreeNode>().Select(n => n.Text)),
 						Text(form, "Description"), Text(form, "Instructions"), Text(form, "PageSource"), Text(form, "CodeBehind") };
 				});
 			}
