@@ -14,7 +14,7 @@ using Xunit;
 /// </summary>
 public class WebTests
 {
-	static readonly string Base = AppDomain.CurrentDomain.BaseDirectory + "/";
+	static readonly string Base = Path.GetDirectoryName(typeof(WebTests).Assembly.Location) + "/";
 	static readonly AppDomain Program;
 
 	static WebTests()

@@ -17,7 +17,7 @@ using Xunit;
 /// </summary>
 public class MainWindowTests
 {
-	static readonly string Out = Path.GetFullPath(AppDomain.CurrentDomain.BaseDirectory + "/../");
+	static readonly string Out = Path.GetFullPath(Path.GetDirectoryName(typeof(MainWindowTests).Assembly.Location) + "/../");
 
 	[Fact]
 	public void ChoosingAVariationStartsTheServerAndShowsItsTextsAndSource()
@@ -30,7 +30,7 @@ public class MainWindowTests
 
 		string dir = Path.Combine(Path.GetTempPath(), "PritaDex.Tests-" + Guid.NewGuid().ToString("N")) + "/";
 		Directory.CreateDirectory(dir);
-		foreach (string file in Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory))
+		foreach (string file in Directory.GetFiles(Path.GetDirectoryName(typeof(MainWindowTests).Assembly.Location)))
 			File.Copy(file, dir + Path.GetFileName(file));
 		TcpListener free = new TcpListener(IPAddress.Loopback, 0);
 		free.Start();
@@ -112,7 +112,7 @@ public class MainWindowTests
 /// </summary>
 public class WebZipTests
 {
-	static readonly string Root = Path.GetFullPath(AppDomain.CurrentDomain.BaseDirectory + "/../../");
+	static readonly string Root = Path.GetFullPath(Path.GetDirectoryName(typeof(WebZipTests).Assembly.Location) + "/../../");
 
 	[Fact]
 	public void WebZipHoldsTheSiteHostedInTheWindowAndSiteZipEveryPageWithItsCode()

@@ -7,7 +7,7 @@ using System.IO;
 // registry (MONO_REGISTRY_PATH), the way a user runs it from the README.
 static class ProgramRun
 {
-	public static readonly string Out = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ".."));
+	public static readonly string Out = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(typeof(ProgramRun).Assembly.Location), ".."));
 
 	public static string NewFolder()
 	{

@@ -16,7 +16,7 @@ using Xunit;
 /// </summary>
 public sealed class SiteServer : IDisposable
 {
-    public static readonly string Root = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../.."));
+    public static readonly string Root = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(typeof(SiteServer).Assembly.Location), "../.."));
     public readonly string Site = Path.Combine(Path.GetTempPath(), "Web.Tests-" + Guid.NewGuid().ToString("N"));
     readonly Process server;
     readonly int port;
