@@ -45,7 +45,7 @@ namespace C1.Web.C1WebChart
             foreach (ChartGroup group in ChartGroups)
             {
                 group.ChartData.SeriesList.Clear();
-                bool hiLo = new[] { Chart2DTypeEnum.HiLo, Chart2DTypeEnum.HiLoOpenClose, Chart2DTypeEnum.Candle }.Contains(group.ChartType);
+                bool hiLo = ChartModel.HiLo(group.ChartType);
                 while (columns.Count > 0 && !(hiLo && group.ChartData.SeriesList.Count > 0))
                 {
                     ChartDataSeries series = group.ChartData.SeriesList.AddNewSeries();
