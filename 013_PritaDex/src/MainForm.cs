@@ -135,12 +135,14 @@ namespace PritaDex
 
 		/// <summary>
 		/// The texts BlankPage writes into its hidden inputs, read from the page the server returns
-		/// (a server just started may not answer at once), then the page's markup and code.
+		/// (a server just started may not answer at once), then the page's markup and code, asked of
+		/// ZipCache by the page's url without its query, so variations share one download.
 		/// </summary>
 		private static string[] Read(string url, string address)
 		{
 			lock (reading)
 			{
+				string file = url.Split('?')[0];
 				string page = null;
 				using (WebClient web = new WebClient())
 					for (int i = 0; page == null; i++)
@@ -149,7 +151,7 @@ namespace PritaDex
 						catch (WebException x) when (x.Response == null && i < 100) { Thread.Sleep(300); }
 					}
 				return new string[] { Hidden(page, "__C1Description"), Hidden(page, "__C1Instructions"),
-					ZipCache.Instance.GetPageSource(url), ZipCache.Instance.GetCodeBehind(url) };
+					ZipCache.Instance.GetPageSource(file), ZipCache.Instance.GetCodeBehind(file) };
 			}
 		}
 

@@ -26,10 +26,10 @@ public class MainWindowTests
 		string built = Out + "WebDev.WebServer/WebDev.WebServer.exe";
 		if (!File.Exists(server) || !File.ReadAllBytes(server).SequenceEqual(File.ReadAllBytes(built)))
 			File.Copy(built, server, true);
-		Environment.SetEnvironmentVariable("tmp", Path.GetTempPath());
 
 		string dir = Path.Combine(Path.GetTempPath(), "PritaDex.Tests-" + Guid.NewGuid().ToString("N")) + "/";
-		Directory.CreateDirectory(dir);
+		Directory.CreateDirectory(dir + "tmp");
+		Environment.SetEnvironmentVariable("tmp", dir + "tmp");
 		foreach (string file in Directory.GetFiles(Path.GetDirectoryName(typeof(MainWindowTests).Assembly.Location)))
 			File.Copy(file, dir + Path.GetFileName(file));
 		TcpListener free = new TcpListener(IPAddress.Loopback, 0);
@@ -55,6 +55,7 @@ public class MainWindowTests
 		main.Join();
 		string[] shown = (string[])program.GetData("shown");
 		string script = new WebClient().DownloadString("http://localhost:" + port + "/PritaDex/scripts/C1WebExamples.js");
+		int zips = Directory.GetFiles(dir + "tmp", "*.zip").Length;
 		AppDomain.Unload(program);
 		Directory.Delete(dir, true);
 
@@ -64,11 +65,13 @@ public class MainWindowTests
 		Assert.Equal("Drag the bar.", shown[2]);
 		Assert.Contains("Inherits=\"WebForms_C1WebSplitter_Horizontal\"", shown[3]);
 		Assert.Contains("C1WebSplitter1.Panel1.MinSize = 90;", shown[4]);
+		Assert.Contains("C1WebSplitter1.Panel1.MinSize = 90;", shown[5]);
+		Assert.Equal(1, zips);
 	}
 
 	/// <summary>
 	/// Runs in the program's domain: chooses Horizontal's first variation in the tree, waits for the
-	/// texts and closes the window.
+	/// texts, then chooses its second and waits for its code, and closes the window.
 	/// </summary>
 	static class InProgram
 	{
@@ -96,7 +99,15 @@ public class MainWindowTests
 						Text(form, "Description"), Text(form, "Instructions"), Text(form, "PageSource"), Text(form, "CodeBehind") };
 				});
 			}
-			AppDomain.CurrentDomain.SetData("shown", shown);
+			TextBox code = (TextBox)form.Controls.Find("CodeBehind", true)[0];
+			form.Invoke((MethodInvoker)delegate { code.Text = ""; tree.SelectedNode = demo.Nodes[1]; });
+			string second = "";
+			for (int i = 0; i < 600 && second == ""; i++)
+			{
+				Thread.Sleep(200);
+				form.Invoke((MethodInvoker)delegate { second = code.Text; });
+			}
+			AppDomain.CurrentDomain.SetData("shown", shown.Concat(new string[] { second }).ToArray());
 			form.Invoke((MethodInvoker)form.Close);
 		}
 
