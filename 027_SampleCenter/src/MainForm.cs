@@ -42,6 +42,8 @@ namespace SampleCenter
 
 			strip.Dock = DockStyle.Top;
 			strip.Height = 46;
+			// The samples size their controls for a narrower font than Mono's; at 7 pt every caption shows.
+			strip.Font = new Font(Font.FontFamily, 7);
 			chart.Dock = DockStyle.Fill;
 
 			Controls.AddRange(new Control[] { chart, strip, list, banner });

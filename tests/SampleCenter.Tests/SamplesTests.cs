@@ -91,7 +91,7 @@ public class SamplesTests : IDisposable
 	}
 
 	[Fact]
-	public void ClickingADoughnutSlicePullsThatSliceOut()
+	public void ClickingADoughnutSlicePullsThatSliceOutAndClicksBesideItDoNot()
 	{
 		Show("Doughnut");
 		Point pa = chart.ChartArea.PlotArea.Location;
@@ -103,6 +103,10 @@ public class SamplesTests : IDisposable
 				chart.ChartGroups[0].CoordToDataIndex(p.X, p.Y, CoordinateFocusEnum.XandYCoord, ref s, ref q, ref d);
 				return s == 2 && d == 0;
 			});
+		// Left of the doughnut, level with the slice, and in its hole.
+		Mouse("Down", MouseButtons.Left, new Point(pa.X + 1, hit.Y));
+		Mouse("Down", MouseButtons.Left, pa + new Size(size.Width / 2, size.Height / 2));
+		Assert.Equal(new[] { 0, 0, 0, 0 }, Data.SeriesList.Select(s => s.Offset));
 		Mouse("Down", MouseButtons.Left, hit);
 		Assert.Equal(new[] { 0, 0, 20, 0 }, Data.SeriesList.Select(s => s.Offset));
 	}
