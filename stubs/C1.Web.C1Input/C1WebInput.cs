@@ -1,16 +1,20 @@
 // Stand-in for the vendor's input controls (mask, date and numeric editors): plain text inputs
-// that keep their text and values on post backs; no masking or spinning in the browser.
+// that keep their text and values on post backs; a mask is a pattern that the browser and the post
+// back check; no spinning in the browser.
 using System;
 using System.Collections.Specialized;
 using System.Globalization;
+using System.Linq;
+using System.Text.RegularExpressions;
 using System.Web.UI;
 using System.Web.UI.WebControls;
 
 namespace C1.Web.C1Input
 {
     /// <summary>
-    /// A text input; its mask is shown as the input's placeholder. With a PasswordChar the text is
-    /// hidden and not sent back to the browser. TextChanged is raised on a post back that changed it.
+    /// A text input; its mask is shown as the input's placeholder and is the pattern that its text
+    /// must fit, else a post back keeps the text before. With a PasswordChar the text is hidden and
+    /// not sent back to the browser. TextChanged is raised on a post back that changed it.
     /// </summary>
     public class C1WebMaskEdit : WebControl, IPostBackDataHandler
     {
@@ -31,6 +35,17 @@ namespace C1.Web.C1Input
 
         public string PasswordChar { get; set; }
 
+        // The mask as a regular expression of the browser's and .NET's: 0 a digit, 9 a digit or a
+        // space, | between words to choose from, any other character itself.
+        string Pattern
+        {
+            get
+            {
+                return string.Concat(Mask.Select(c => c == '0' ? @"\d" : c == '9' ? @"[\d ]"
+                    : @"^$\.*+?()[]{}/".IndexOf(c) >= 0 ? @"\" + c : c.ToString()));
+            }
+        }
+
         public event EventHandler TextChanged
         {
             add { Events.AddHandler(TextChangedEvent, value); }
@@ -45,13 +60,17 @@ namespace C1.Web.C1Input
             if (string.IsNullOrEmpty(PasswordChar))
                 writer.AddAttribute(HtmlTextWriterAttribute.Value, Text);
             if (!string.IsNullOrEmpty(Mask))
+            {
                 writer.AddAttribute("placeholder", Mask);
+                writer.AddAttribute("pattern", Pattern);
+            }
         }
 
         public bool LoadPostData(string postDataKey, NameValueCollection postCollection)
         {
             string posted = postCollection[postDataKey];
-            if (posted == Text)
+            // Empty fits, as in the browser.
+            if (posted == Text || !string.IsNullOrEmpty(Mask) && !Regex.IsMatch(posted, "^(?:" + Pattern + ")?$", RegexOptions.ECMAScript))
                 return false;
             Text = posted;
             return true;
@@ -65,7 +84,7 @@ namespace C1.Web.C1Input
         }
     }
 
-    /// <summary>A date and time shown in DateFormat (a .NET format string); what is typed is kept as typed.</summary>
+    /// <summary>A date and time shown in DateFormat (a .NET format string); what is typed is read as a date, else left unchanged.</summary>
     public class C1WebDateEdit : C1WebMaskEdit
     {
         public C1WebDateEdit()
@@ -77,7 +96,18 @@ namespace C1.Web.C1Input
 
         public DateTime Date
         {
-            set { Text = value.ToString(DateFormat); }
+            set { base.Text = value.ToString(DateFormat); }
+        }
+
+        public override string Text
+        {
+            get { return base.Text; }
+            set
+            {
+                DateTime typed;
+                if (DateTime.TryParse(value, out typed))
+                    Date = typed;
+            }
         }
     }
 

@@ -1,6 +1,7 @@
 // Stand-in for the vendor's web grid: the rows of its data source control in a plain HTML table,
-// with a numeric pager, sorting by a header, editing of a row updated through the data source, and
-// grouping by columns (group header rows with sums) that post back links move and remove.
+// with a numeric pager, sorting by a header, editing of a row updated through the data source,
+// grouping by columns (group header rows with sums) that post back links move and remove, and fixed
+// columns that stay at the left while the grid scrolls.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -90,7 +91,7 @@ namespace C1.Web.C1WebGrid
 
         public string HeaderText { get; set; }
 
-        /// <summary>Kept out of horizontal scrolling by the vendor's grid; here only a setting.</summary>
+        /// <summary>Kept out of horizontal scrolling: its cells are sticky, placed by a script.</summary>
         public bool Fixed { get; set; }
 
         public C1AggregateEnum Aggregate { get; set; }
@@ -198,6 +199,13 @@ namespace C1.Web.C1WebGrid
         C1GridItem editItem;
         object editKey;
 
+        // Each cell of a fixed column stands right of the fixed cells before it in its row.
+        const string FixScript = @"(function (rows) {
+  for (var i = 0; i < rows.length; i++)
+    for (var j = 0, left = 0, c; c = rows[i].cells[j]; j++)
+      if (c.style.position == 'sticky') { c.style.left = left + 'px'; left += c.offsetWidth; }
+})(document.getElementById('{0}').getElementsByTagName('tr'));";
+
         public C1WebGrid()
         {
             PageSize = 10;
@@ -282,6 +290,8 @@ namespace C1.Web.C1WebGrid
             // Made again, so that what the events changed shows.
             RequiresDataBinding = true;
             base.OnPreRender(e);
+            if (columns.Any(c => c.Fixed))
+                Page.ClientScript.RegisterStartupScript(typeof(C1WebGrid), ClientID, FixScript.Replace("{0}", ClientID), true);
         }
 
         protected override DataSourceSelectArguments CreateDataSourceSelectArguments()
@@ -314,6 +324,7 @@ namespace C1.Web.C1WebGrid
             {
                 TableHeaderCell cell = new TableHeaderCell();
                 header.Cells.Add(cell);
+                Fix(cell, column);
                 int index = columns.IndexOf(column);
                 bool bound = column is C1BoundColumn;
                 if (AllowSorting && bound)
@@ -336,6 +347,7 @@ namespace C1.Web.C1WebGrid
                 {
                     TableCell cell = new TableCell();
                     item.Cells.Add(cell);
+                    Fix(cell, column);
                     column.InitializeCell(cell, rows[row], row, editing);
                 }
                 if (editing)
@@ -361,6 +373,15 @@ namespace C1.Web.C1WebGrid
                 }
                 Add(table, pager, pagerStyle);
             }
+        }
+
+        // A fixed column's cell keeps its place and covers, with its row's background, what scrolls under it.
+        static void Fix(TableCell cell, C1Column column)
+        {
+            if (!column.Fixed)
+                return;
+            cell.Style["position"] = "sticky";
+            cell.Style["background-color"] = "inherit";
         }
 
         void Add(Table table, C1GridItem item, TableItemStyle style)

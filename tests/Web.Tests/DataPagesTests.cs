@@ -27,15 +27,19 @@ public class DataPagesTests
 
     [Theory]
     [InlineData("C1WebGrid/Editing.aspx", ">Edit</a>")]
-    [InlineData("C1WebGrid/FixedColumns.aspx", "style=\"width:500px;overflow-x:auto;\"")]
+    [InlineData("C1WebGrid/FixedColumns.aspx", "style=\"width:500px;overflow-x:auto;\"",
+        "<td style=\"position:sticky;background-color:inherit;\">ALFKI</td><td style=\"position:sticky;background-color:inherit;\">Alfreds Futterkiste</td><td>Maria Anders</td>",
+        "getElementById('ctl00_ContentPlaceHolder1_C1WebGrid1').getElementsByTagName('tr')")]
     [InlineData("C1WebGrid/OutlookGrouping.aspx", "<td colspan=\"5\">Category: Beverages</td>")]
     [InlineData("C1WebGrid/Sorting.aspx", "<td>Chai</td>")]
     [InlineData("C1WebGrid/Subtotals.aspx", "<td>Nancy Davolio</td><td>1996</td><td>Germany</td><td>Chai</td><td>144.00</td>")]
     [InlineData("C1WebGrid/VerticalScrolling.aspx", "style=\"height:200px;overflow-y:auto;\"")]
     [InlineData("C1WebReport/OnDemand.aspx", "<td>Seafood</td><td>Carnarvon Tigers</td><td>16 kg pkg.</td><td>42</td>")]
-    public void PagesShowTheDatabase(string page, string expected)
+    public void PagesShowTheDatabase(string page, params string[] expected)
     {
-        Assert.Contains(expected, site.Get("WebForms/" + page));
+        string html = site.Get("WebForms/" + page);
+        foreach (string part in expected)
+            Assert.Contains(part, html);
     }
 
     [Fact]

@@ -28,22 +28,30 @@ public class InputAndDynamicTests
     }
 
     [Fact]
-    public void DateEditSetsNowOnTheFirstRequestOnly()
+    public void DateEditSetsNowOnTheFirstRequestOnlyAndReadsDates()
     {
         const string page = "WebForms/C1WebInput/DateEdit.aspx";
         string html = site.Get(page);
         Assert.Equal(DateTime.Today.ToString("D"), Value(html, "C1WebDateEdit2"));
-        html = site.PostBack(page, html, Prefix + "C1WebDateEdit1", "01/02/2003", Prefix + "Button1", "Submit");
-        Assert.Equal("01/02/2003", Value(html, "C1WebDateEdit1"));
+        string now = Value(html, "C1WebDateEdit4");
+        html = site.PostBack(page, html, Prefix + "C1WebDateEdit1", "2003-01-02", Prefix + "C1WebDateEdit4", "02/30/2021 10:00", Prefix + "Button1", "Submit");
+        Assert.Equal(new DateTime(2003, 1, 2).ToString("d"), Value(html, "C1WebDateEdit1"));
         Assert.Equal(DateTime.Today.ToString("D"), Value(html, "C1WebDateEdit2"));
+        Assert.Equal(now, Value(html, "C1WebDateEdit4"));
     }
 
     [Fact]
     public void MaskAndNumericEditsShowTheirEditorsWithinTheirRange()
     {
-        Assert.Contains("placeholder=\"(999) 000-0000\"", site.Get("WebForms/C1WebInput/MaskEdit.aspx"));
+        const string masks = "WebForms/C1WebInput/MaskEdit.aspx";
+        string html = site.Get(masks);
+        Assert.Contains(@"placeholder=""(999) 000-0000"" pattern=""\([\d ][\d ][\d ]\) \d\d\d-\d\d\d\d""", html);
+        html = site.PostBack(masks, html, Prefix + "C1WebMaskEdit2", "12345-    ", Prefix + "C1WebMaskEdit4", "French");
+        html = site.PostBack(masks, html, Prefix + "C1WebMaskEdit2", "ABCDE", Prefix + "C1WebMaskEdit4", "Klingon");
+        Assert.Equal("12345-    ", Value(html, "C1WebMaskEdit2"));
+        Assert.Equal("French", Value(html, "C1WebMaskEdit4"));
         const string page = "WebForms/C1WebInput/NumericEdit.aspx";
-        string html = site.Get(page);
+        html = site.Get(page);
         Assert.Equal("12,50 %", Value(html, "C1WebPercentEdit1"));
         Assert.Equal("£1,234.56", Value(html, "C1WebCurrencyEdit1"));
         html = site.PostBack(page, html, Prefix + "C1WebNumericEdit1", "5000", Prefix + "C1WebCurrencyEdit1", "£99.5", Prefix + "Button1", "Submit");
