@@ -26,7 +26,7 @@ Module Program
         Console.WriteLine("Mozart removed: {0} works left", ds.Opus.Select().Length)
     End Sub
 
-    ' 024 and 026: customers found by their user code; 026 also keeps a call list.
+    ' 024, 026 and 028: customers found by their user code; 026 also keeps a call list.
     Private Sub Customers()
         Dim customers As New Tutor04.dsCustomers()
         customers.Customers.AddCustomersRow("AB01", "Smith", "Anna", "Acme", #3/1/2024#, 5551234, 1)
@@ -39,6 +39,13 @@ Module Program
         Dim customer As Tutor13.dsTutor13.CustomersRow = tutor13.Customers.FindByUserCode("PG01")
         tutor13.CallList.AddCallListRow(customer.Company, customer.Phone, #4/15/2024#)
         Console.WriteLine("Call list: {0} at {1} on {2:d}", tutor13.CallList(0).Customer, tutor13.CallList(0).Phone, tutor13.CallList(0).CallDate)
+
+        ' 028 defines Tutor13.dsTutor13 too, so it is loaded by its assembly's name and used late bound.
+        Dim tutor13b As Object = Activator.CreateInstance(Type.GetType("Tutor13.dsTutor13, Tutor13b", True))
+        tutor13b.Customers.AddCustomersRow("Hooli", #4/2/2024#, 2, "Gavin", "Belson", 5550199, "GB02")
+        tutor13b.Customers.AddCustomersRow("Pied Piper", #4/3/2024#, 1, "Richard", "Hendricks", 5550123, "RH03")
+        Dim richard As Object = tutor13b.Customers.FindByUserCode("rh03")
+        Console.WriteLine("028 rh03: {0} {1} of {2}, one of {3} customers", richard.FirstName, richard.LastName, richard.Company, tutor13b.Customers.Count)
     End Sub
 
     ' 016 and 025: the Contacts tables; contacts still waiting for a call back.

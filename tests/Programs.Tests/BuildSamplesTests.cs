@@ -13,6 +13,10 @@ public class BuildSamplesTests
 		"<Target Name=\"Rebuild\"><Touch Files=\"rebuilt-$(Configuration).txt\" AlwaysCreate=\"true\"/></Target>" +
 		"<Target Name=\"Clean\"><Touch Files=\"cleaned.txt\" AlwaysCreate=\"true\"/></Target></Project>";
 
+	// A real SDK-style project; it takes the packages the main build takes, so restores offline.
+	const string SdkProject = "<Project Sdk=\"Microsoft.NET.Sdk\"><PropertyGroup><TargetFramework>net48</TargetFramework></PropertyGroup>" +
+		"<ItemGroup><PackageReference Include=\"Microsoft.NETFramework.ReferenceAssemblies.net48\" Version=\"1.0.3\" /></ItemGroup></Project>";
+
 	readonly string dir = ProgramRun.NewFolder();
 	readonly string registry = ProgramRun.NewFolder();
 
@@ -34,20 +38,24 @@ public class BuildSamplesTests
 		return output;
 	}
 
-	static void WaitFor(string file)
+	static void WaitFor(string file, bool exists = true)
 	{
-		for (int i = 0; i < 600 && !File.Exists(file); i++)
+		for (int i = 0; i < 600 && File.Exists(file) != exists; i++)
 			Thread.Sleep(100);
-		Assert.True(File.Exists(file), file);
+		Assert.True(File.Exists(file) == exists, file);
 	}
 
 	[Fact]
-	public void BuildsEachConfigurationOfThe2005ProjectsThroughMSBuild()
+	public void BuildsEachConfigurationOfThe2005ProjectsThroughMSBuildAndCleansDebug()
 	{
+		File.WriteAllText(Path.Combine(dir, "Demo2005", "Demo2005.csproj"), SdkProject);
 		Run("debug release");
-		WaitFor(Path.Combine(dir, "Demo2005", "built-debug.txt"));
-		WaitFor(Path.Combine(dir, "Demo2005", "built-release.txt"));
-		Assert.False(File.Exists(Path.Combine(dir, "Old", "built-debug.txt")));
+		string debug = Path.Combine(dir, "Demo2005", "bin", "Debug", "net48", "Demo2005.dll");
+		WaitFor(debug);
+		WaitFor(Path.Combine(dir, "Demo2005", "bin", "Release", "net48", "Demo2005.dll"));
+		Assert.False(File.Exists(Path.Combine(dir, "Old", "built-Debug.txt")));
+		Run("clean");	// no configuration: Debug, the folder that debug built
+		WaitFor(debug, false);
 	}
 
 	[Fact]
