@@ -56,7 +56,7 @@ public class MainWindowTests
 		string[] shown = (string[])program.GetData("shown");
 		string script = new WebClient().DownloadString("http://localhost:" + port + "/PritaDex/scripts/C1WebExamples.js");
 		int zips = Directory.GetFiles(dir + "tmp", "*.zip").Length;
-		AppDomain.Unload(program);
+		// The program's domain stays for the runner's process to end: unloading it can abort Mono's timer thread.
 		Directory.Delete(dir, true);
 
 		Assert.Equal("Compound|Full Size|Horizontal|Vertical Minimum Size|Incremental Resizing|Continuous Resizing", shown[0]);
