@@ -4,6 +4,7 @@ using System.IO.Compression;
 using System.Linq;
 using System.Net;
 using System.Net.Sockets;
+using System.Reflection;
 using System.Runtime.InteropServices;
 using System.Text.RegularExpressions;
 using System.Threading;
@@ -56,7 +57,9 @@ public class MainWindowTests
 		string[] shown = (string[])program.GetData("shown");
 		string script = new WebClient().DownloadString("http://localhost:" + port + "/PritaDex/scripts/C1WebExamples.js");
 		int zips = Directory.GetFiles(dir + "tmp", "*.zip").Length;
-		// The program's domain stays for the runner's process to end: unloading it can abort Mono's timer thread.
+		// The program's domain stays for the runner's process to end (unloading it can abort Mono's timer
+		// thread); the server it started is ended as the unloading did, by WebServer's finalizer.
+		program.DoCallBack(InProgram.StopServer);
 		Directory.Delete(dir, true);
 
 		Assert.Equal("Compound|Full Size|Horizontal|Vertical Minimum Size|Incremental Resizing|Continuous Resizing", shown[0]);
@@ -109,6 +112,11 @@ public class MainWindowTests
 			}
 			AppDomain.CurrentDomain.SetData("shown", shown.Concat(new string[] { second }).ToArray());
 			form.Invoke((MethodInvoker)form.Close);
+		}
+
+		public static void StopServer()
+		{
+			typeof(C1.Demo.WebServer).GetMethod("Finalize", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(C1.Demo.WebServer.Instance, null);
 		}
 
 		static string Text(Form form, string name)
