@@ -43,7 +43,7 @@ Public Class DataSet1
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-        MyBase.New(info, context)
+        MyBase.New(info, context, False)
         ' Binary path: the base constructor has already rebuilt the tables, and each table's own
         ' deserialization constructor re-reads its columns, so only the DataSet fields are re-read
         ' here (initTable False).

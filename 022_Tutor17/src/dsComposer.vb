@@ -33,7 +33,7 @@ Public Class dsComposer
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
-        MyBase.New(info, context)
+        MyBase.New(info, context, False)
         If (Me.IsBinarySerialized(info, context) = True) Then
             ' After binary deserialization the base constructor has already rebuilt the tables,
             ' and each table's own serialization constructor binds its columns. So only the table

@@ -31,7 +31,7 @@ Public Class dsCustomers
     
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
-        MyBase.New(info, context)
+        MyBase.New(info, context, false)
         ' In the binary path the base constructor has already restored tables and rows. The
         ' table's own serialization constructor rebinds its columns, so only the data set field is
         ' rebound here.

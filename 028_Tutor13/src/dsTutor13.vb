@@ -39,7 +39,7 @@ Public Class dsTutor13
     End Sub
     
     Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
-        MyBase.New(info, context)
+        MyBase.New(info, context, false)
         ' Binary payloads come back with typed tables already rebuilt by the base constructor.
         ' Each table's own deserialization constructor has already bound its columns, so only the
         ' DataSet's table fields are set here.

@@ -15,6 +15,7 @@ Public Class DataSetTests
         Assert.Equal("Bach", mass.Last)
         Assert.Same(bach, mass.ComposerRow)
         Assert.Equal(2, bach.GetOpusRows().Length)
+        Assert.Equal("Bach", RoundTrip(ds).Opus(0).ComposerRow.Last)
         mass.SetLastNull()
         Assert.Null(mass.ComposerRow)
     End Sub
@@ -61,6 +62,7 @@ Public Class DataSetTests
         Assert.Throws(Of ConstraintException)(Sub() ds.Customers.AddCustomersRow("AB01", "Other", "Eve", "Initech", #3/3/2024#, 5550000, 1))
         Assert.Throws(Of NoNullAllowedException)(Sub() ds.Customers.AddCustomersRow(Nothing, "Other", "Eve", "Initech", #3/3/2024#, 5550000, 1))
 
+        Assert.Equal("Jones", RoundTrip(ds).Customers.FindByUserCode("CD02").LastName)
         AssertNullHandling(found, "Phone")
     End Sub
 
@@ -80,6 +82,7 @@ Public Class DataSetTests
 
         Dim cal As Object = ds.CallList.AddCallListRow(found.Company, found.Phone, #4/15/2024#)
         Assert.Equal("Initech", CStr(ds.CallList(0).Customer))
+        Assert.Equal("Gibbons", CStr(RoundTrip(ds).Customers.FindByUserCode("PG01").LastName))
         AssertNullHandling(cal, "CallDate")
     End Sub
 
@@ -90,6 +93,7 @@ Public Class DataSetTests
 
         Assert.Same(anna, ds.Contacts.Select("Callback = True")(0))
         Assert.Equal(#4/30/2024#, anna.Contacted)
+        Assert.Equal("Smith", RoundTrip(ds).Contacts(0).LastName)
         AssertNullHandling(anna, "Comments")
     End Sub
 
@@ -100,6 +104,7 @@ Public Class DataSetTests
 
         Assert.Equal(CShort(3), carl.ContactType)
         Assert.Equal("EF03", carl.UserCode)
+        Assert.Equal("EF03", RoundTrip(ds).Contacts(0).UserCode)
         AssertNullHandling(carl, "Expr1")
     End Sub
 
@@ -114,8 +119,19 @@ Public Class DataSetTests
 
         Assert.Equal(#3/26/1827#, ds.Composer(0).Death)
         Assert.True(glass.IsDeathNull())
+        Assert.Equal("Glass", RoundTrip(ds).Composer(1).Last)
         AssertNullHandling(glass, "Birth")
     End Sub
+
+    ' A copy through serialization in the XML remoting format, the default, as remoting sends it.
+    Private Shared Function RoundTrip(ds As DataSet) As Object
+        Using stream As New IO.MemoryStream()
+            Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+            formatter.Serialize(stream, ds)
+            stream.Position = 0
+            Return formatter.Deserialize(stream)
+        End Using
+    End Function
 
     ' SetXNull stores DBNull, IsXNull reports it and the typed getter refuses it.
     Private Shared Sub AssertNullHandling(row As Object, column As String)
