@@ -50,7 +50,7 @@ public class Contents : System.Web.UI.Page
 
 	        try
 	        {
-		        if (row["method"]!=null)
+		        if (row["method"]!=DBNull.Value)
 		        {
     			    child.ClientScripts.Add(new ScriptDef("onclick",
 	    				    string.Format("javascript:SetTitle(this, '{0} ({1})');", item.Text, child.Text)));
@@ -63,7 +63,7 @@ public class Contents : System.Web.UI.Page
 
 	    try
 	    {
-		    if (row["url"]!=null)
+		    if (row["url"]!=DBNull.Value)
 		    {
                 child.ClientScripts.Add(new ScriptDef("onclick",
 					    string.Format("javascript:SetTitle(this, '{0}');", child.Text)));

@@ -106,6 +106,7 @@ namespace buildSamples
                     p.WaitForExit();
                 else
                     p.WaitForExit( 10000 );
+                p.Close();
 
             }
             public void buildProject( string projFile )
@@ -183,7 +184,7 @@ namespace buildSamples
                     }
                     // With no configurations listed, a plain build runs nothing at all.
                     foreach(string s in m_configs)
-                        doBuild(string.Format(command,s));
+                        doBuild(command.Replace("{0}",s));
                 }
             }
             static string[] targs = null;
@@ -201,8 +202,9 @@ namespace buildSamples
                     foreach (string target in targs)
                     {
                         int i = 0;
-                        // An empty entry, such as one left by a trailing ';', makes this index
-                        // throw.
+                        // An empty entry, such as one left by a trailing ';', is passed over.
+                        if (target.Length == 0)
+                            continue;
                         char c = target[i];
                         // Entries starting with '~' apply only to directories and all others only
                         // to files; for a directory the '~' is stepped over before the sign is
@@ -365,9 +367,12 @@ namespace buildSamples
 	
 	            rkVs = rk.OpenSubKey( "SOFTWARE\\Microsoft\\VisualStudio\\" + bpver );
 	            // InstallDir is expected to end with a path separator, since devenv.exe is
-	            // appended without one.
-	            bp = (string)rkVs.GetValue("InstallDir");
-	            rkVs.Close();
+	            // appended without one. Without the key, devenv.exe is looked for on the PATH.
+	            if( rkVs != null )
+	            {
+	                bp = (string)rkVs.GetValue("InstallDir");
+	                rkVs.Close();
+	            }
 	            rk.Close();
  
 	            bp += "devenv.exe";
@@ -441,7 +446,7 @@ namespace buildSamples
                             break;
 			        }
 		        }
-		        else if( opts.defTarget[0] == '*' )
+		        else if( opts.defTarget.StartsWith( "*" ) )
 			        opts.defTarget = null;
 
 	            if( opts.buildProgram == null )

@@ -19,7 +19,9 @@ namespace C1.Demo
 		{
 			get
 			{
-				DesignerVerbCollection verbs = base.Verbs;
+				// A copy, since base.Verbs is one collection kept for every read.
+				DesignerVerbCollection verbs = new DesignerVerbCollection();
+				verbs.AddRange(base.Verbs);
 				verbs.Add(new DesignerVerb("Update Zip...", new EventHandler(UpdateZip)));
 				return verbs;
 			}
@@ -89,49 +91,54 @@ namespace C1.Demo
 			C1.C1Zip.C1ZipFile zip = new C1.C1Zip.C1ZipFile();
 			zip.Create(zipfile);
 
-			// Embed active file.
-
-			zip.Entries.Add(fileName);
-
-			// Embed associated files.
-
-			object projectItems = documentType.InvokeMember(
-				"ProjectItems",
-				BindingFlags.GetProperty,
-				null,
-				projectItem, 
-				null);
-			int count = (int)projectType.InvokeMember(
-				"Count",
-				BindingFlags.GetProperty,
-				null,
-				projectItems, 
-				null);
-
-			// The Item collection here is indexed from 1 to Count.
-			for (int n = 1; n <= count; n++)
+			try
 			{
-				object[] args = { n };
-				object item = projectType.InvokeMember(
-					"Item",
-					BindingFlags.InvokeMethod,
-					null,
-					projectItems,
-					args);
-				
-				string name = documentType.InvokeMember(
-					"Name",
+				// Embed active file.
+
+				zip.Entries.Add(fileName);
+
+				// Embed associated files.
+
+				object projectItems = documentType.InvokeMember(
+					"ProjectItems",
 					BindingFlags.GetProperty,
 					null,
-					item, 
-					null).ToString();
+					projectItem, 
+					null);
+				int count = (int)projectType.InvokeMember(
+					"Count",
+					BindingFlags.GetProperty,
+					null,
+					projectItems, 
+					null);
 
-				// Child items are taken to live in the active file's folder. itemPath is used as a
-				// prefix without adding a separator.
-				zip.Entries.Add(itemPath + name);
+				// The Item collection here is indexed from 1 to Count.
+				for (int n = 1; n <= count; n++)
+				{
+					object[] args = { n };
+					object item = projectType.InvokeMember(
+						"Item",
+						BindingFlags.InvokeMethod,
+						null,
+						projectItems,
+						args);
+				
+					string name = documentType.InvokeMember(
+						"Name",
+						BindingFlags.GetProperty,
+						null,
+						item, 
+						null).ToString();
+
+					// Child items are taken to live in the active file's folder. itemPath is used as a
+					// prefix without adding a separator.
+					zip.Entries.Add(itemPath + name);
+				}
 			}
-
-			zip.Close();
+			finally
+			{
+				zip.Close();
+			}
 
 			// Only the project update is guarded. Failures while building the zip propagate to the
 			// designer.

@@ -171,9 +171,10 @@ namespace C1.Demo
 			}
 			catch
 			{
-				// On failure server ends up null, which makes ValidateUrl use the remote host.
+				// On failure server ends up null and ValidateUrl uses the remote host.
 				server.Close();
 				server = null;
+				uselocal = false;
 			}
 		}
 
@@ -184,7 +185,8 @@ namespace C1.Demo
 
 			if (testactive)
 			{
-				// The test runs once. Later calls only restart a started process that has exited.
+				// The test runs once; a server already active is used as it is. Later calls only
+				// restart a started process that has exited.
 				testactive = false;
 
 				if (!IsActive())
@@ -193,8 +195,8 @@ namespace C1.Demo
 			else if (uselocal && server != null && server.HasExited)
 				Start();
 
-			// The remote host is prefixed whenever this instance holds no started process.
-			string b = server == null ? _remotehost : _localhost;
+			// The remote host is prefixed whenever the local server is not used or could not be started.
+			string b = uselocal ? _localhost : _remotehost;
 
 			return b + url;
 		}

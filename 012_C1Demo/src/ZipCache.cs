@@ -72,30 +72,40 @@ namespace C1.Demo
 			C1.C1Zip.C1ZipFile zip = new C1.C1Zip.C1ZipFile();
 			zip.Open(GetTempFileName(url));
 
-			string entryname = GetZipEntryName(url);
-			StreamReader sr = new StreamReader(zip.Entries[entryname].OpenReader());
+			try
+			{
+				string entryname = GetZipEntryName(url);
+				StreamReader sr = new StreamReader(zip.Entries[entryname].OpenReader());
 
-			string s = sr.ReadToEnd();
-			sr.Close();
-			
-			zip.Close();
+				string s = sr.ReadToEnd();
+				sr.Close();
 
-			return s;
+				return s;
+			}
+			finally
+			{
+				zip.Close();
+			}
 		}
 		public string GetCodeBehind(string url)
 		{
 			C1.C1Zip.C1ZipFile zip = new C1.C1Zip.C1ZipFile();
 			zip.Open(GetTempFileName(url));
 
-			// The code-behind entry is the page name plus ".cs", e.g. "Page.aspx.cs".
-			string entryname = string.Format("{0}{1}", GetZipEntryName(url), ".cs");
-			StreamReader sr = new StreamReader(zip.Entries[entryname].OpenReader());
-			string s = sr.ReadToEnd();
-			sr.Close();
-			
-			zip.Close();
+			try
+			{
+				// The code-behind entry is the page name plus ".cs", e.g. "Page.aspx.cs".
+				string entryname = string.Format("{0}{1}", GetZipEntryName(url), ".cs");
+				StreamReader sr = new StreamReader(zip.Entries[entryname].OpenReader());
+				string s = sr.ReadToEnd();
+				sr.Close();
 
-			return s;
+				return s;
+			}
+			finally
+			{
+				zip.Close();
+			}
 		}
 
 		public static readonly ZipCache Instance = new ZipCache();

@@ -121,6 +121,7 @@ namespace InstallToolboxControls
       RegistryKey regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(p, true);
       if (regKey != null)
       {
+        regKey.Close();
         return true;
       }
       return false;
@@ -376,9 +377,8 @@ namespace InstallToolboxControls
       string tabName = name;
       ToolBoxTab c1Tab = null;
       int tabCount = toolBox.ToolBoxTabs.Count;
-      // The loop starts at 1 and stops before Count, so the tab at index Count is never compared;
-      // if the named tab sits there, a second tab with the same name is added.
-      for (int i = 1; i < tabCount; i++)
+      // The tabs are indexed from 1 to Count.
+      for (int i = 1; i <= tabCount; i++)
       {
         ToolBoxTab tab = toolBox.ToolBoxTabs.Item(i);
         if (tab.Name == tabName)
@@ -417,9 +417,8 @@ namespace InstallToolboxControls
       ToolBox toolBox = (ToolBox)toolboxWindow.Object;
       ToolBoxTab c1Tab = null;
       int tabCount = toolBox.ToolBoxTabs.Count;
-      // The loop starts at 1 and stops before Count, so the tab at index Count is never compared
-      // and a matching tab there is not found; the tab is then left in place.
-      for (int i = 1; i < tabCount; i++)
+      // The tabs are indexed from 1 to Count.
+      for (int i = 1; i <= tabCount; i++)
       {
         ToolBoxTab tab = toolBox.ToolBoxTabs.Item(i);
         if (tab.Name == name)
@@ -429,7 +428,6 @@ namespace InstallToolboxControls
         }
       }
 
-      // If the tab does not exist, the solution is not closed and the DTE object is not released.
       if (c1Tab != null)
       {
         c1Tab.Activate();
@@ -463,9 +461,9 @@ namespace InstallToolboxControls
           {
           }
         }
-        dte.Solution.Close(false);
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(dte);
       }
+      dte.Solution.Close(false);
+      System.Runtime.InteropServices.Marshal.ReleaseComObject(dte);
     }
 
     void Register()

@@ -333,8 +333,8 @@ namespace SampleCenter
 				}
 
 				// Only whole sizes 8 to 32 are listed. A font with a fractional or unlisted size
-				// leaves nothing selected after the assignment, and the size handler would then
-				// fail casting a null item to int.
+				// leaves nothing selected after the assignment, and the size handler then changes
+				// nothing.
 				if (cb3.SelectedItem == null || ((int)cb3.SelectedItem != _style.Font.Size))
 				{
 					// The size is cut to an int because the items are boxed ints. Setting a boxed
@@ -366,7 +366,7 @@ namespace SampleCenter
 		private void ComboBoxSize_SelectedIndexChanged(object sender, EventArgs e)
 		{
 			ComboBox cb = (ComboBox)sender;
-			if (_style != null)
+			if (_style != null && cb.SelectedItem != null)
 			{
 				Font font0 = _style.Font;
 				// SelectedItem holds a boxed int. The explicit cast unboxes it, and passing it to

@@ -215,12 +215,11 @@ namespace SampleCenter
 			string[] split = text.Split(new char[] {'=', ','});
 			if (split != null && split.Length == 8)
 			{
-				// Parsing uses the current culture, so a culture with a comma decimal separator
-				// would change how these values read.
-				double near = double.Parse(split[1]);
-				double far = double.Parse(split[3]);
-				double up = double.Parse(split[5]);
-				double low = double.Parse(split[7]);
+				// The texts are written with a period, so they are read in the invariant culture.
+				double near = double.Parse(split[1], System.Globalization.CultureInfo.InvariantCulture);
+				double far = double.Parse(split[3], System.Globalization.CultureInfo.InvariantCulture);
+				double up = double.Parse(split[5], System.Globalization.CultureInfo.InvariantCulture);
+				double low = double.Parse(split[7], System.Globalization.CultureInfo.InvariantCulture);
 				AlarmZonesCollection coll = c1chart1.ChartArea.PlotArea.AlarmZones;
 				// The same extents apply to every zone in the collection.
 				foreach (AlarmZone az in coll)

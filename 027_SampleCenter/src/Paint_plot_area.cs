@@ -133,6 +133,7 @@ namespace SampleCenter
 			ImageAttributes imgattr2 = new ImageAttributes();
 			imgattr2.SetColorMatrix(cm);				
 			e.Graphics.DrawImage(bm, rect, 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, imgattr2);
+			imgattr2.Dispose();
 		}
 	}
 }

@@ -95,7 +95,7 @@ namespace SampleCenter
 									new double[]{20,22,19,24,25,22,17,18,15}
 								};
 			// Fill the chart with data
-			chart.ChartGroups.Group0.ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Scatter;
+			chart.ChartGroups.Group0.ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Polar;
 			ChartDataSeriesCollection dsc = chart.ChartGroups[0].ChartData.SeriesList;
 			ChartDataSeries cds = null;
 

@@ -31,6 +31,7 @@ namespace SampleCenter
 			c1chart1.ChartArea.PlotArea.View3D.Rotation = 45;
 			c1chart1.ChartArea.PlotArea.View3D.Elevation = 45;
 			c1chart1.ChartGroups[0].ChartType = Chart2DTypeEnum.Bar;
+			c1chart1.ChartGroups[0].Use3D = true;
 
 			// Other actions are unbound so a plain left drag means Rotate only.
 			foreach (C1.Win.C1Chart.Action a in c1chart1.Interaction.Actions)

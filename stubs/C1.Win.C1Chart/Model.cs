@@ -531,7 +531,7 @@ namespace C1.Win.C1Chart
 	{
 		int start;
 		internal Circular(ChartModel chart) : base(chart) { }
-		/// <summary>The angle, in degrees clockwise from three o'clock, where the first slice starts.</summary>
+		/// <summary>The angle, in degrees clockwise from three o'clock, where the first slice starts; on a polar chart, counter-clockwise, where X = 0 lies.</summary>
 		public int Start { get => start; set => Set(ref start, value); }
 	}
 
@@ -853,7 +853,7 @@ namespace C1.Win.C1Chart
 		public bool Selected { get; set; }
 	}
 
-	public enum Chart2DTypeEnum { XYPlot, XY, Scatter, Bar, Pie, Area, Radar, Step, HiLo, HiLoOpenClose, Candle }
+	public enum Chart2DTypeEnum { XYPlot, XY, Scatter, Bar, Pie, Area, Radar, Polar, Step, HiLo, HiLoOpenClose, Candle }
 	public enum SymbolShapeEnum { None, Box, Dia, Dot, Diamond, Tri }
 	public enum LinePatternEnum { Solid, Dash, None }
 	public enum FillTypeEnum { Solid, Gradient }

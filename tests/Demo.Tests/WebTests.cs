@@ -1,8 +1,10 @@
 using System;
+using System.Diagnostics;
 using System.IO;
 using System.IO.Compression;
 using System.Net;
 using System.Net.Sockets;
+using System.Threading;
 using System.Threading.Tasks;
 using C1.Demo;
 using Xunit;
@@ -10,7 +12,7 @@ using Xunit;
 /// <summary>
 /// WebServer and ZipCache are one instance each per AppDomain. They run in a domain of their own
 /// whose base directory ends with a separator, as a program's does (the test runner's does not).
-/// The site is a small web.zip written here; no local server runs.
+/// The site is a small web.zip written here; a local server runs only where a test starts one.
 /// </summary>
 public class WebTests
 {
@@ -45,6 +47,12 @@ public class WebTests
 	public void WebServerUnpacksTheSiteAndUsesTheRemoteHostWithoutALocalServer()
 	{
 		Program.DoCallBack(InProgram.Unpacks);
+	}
+
+	[Fact]
+	public void WebServerUsesTheLocalServerThatIsAlreadyRunning()
+	{
+		Program.DoCallBack(InProgram.UsesTheRunningServer);
 	}
 
 	[Fact]
@@ -94,6 +102,43 @@ public class WebTests
 
 			server.Initialize("http://localhost", 0, "http://demos.example", "/PritaDex");
 			Assert.Equal("http://demos.example/PritaDex/Default.aspx", server.ValidateUrl("/PritaDex/Default.aspx"));
+		}
+
+		/// <summary>
+		/// Starts the development web server on the unpacked site under the server's own process name,
+		/// as on Windows, before WebServer's first request.
+		/// </summary>
+		public static void UsesTheRunningServer()
+		{
+			WebServer server = WebServer.Instance;
+			string web = AppDomain.CurrentDomain.BaseDirectory + "web";
+			Directory.CreateDirectory(web + "/bin");
+			File.Copy(AppDomain.CurrentDomain.BaseDirectory + "../WebDev.WebServer/WebDev.WebServer.exe", web + "/bin/WebDev.WebServer.exe", true);
+			string named = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"), "WebDev.WebServer");
+			Directory.CreateDirectory(Path.GetDirectoryName(named));
+			File.Copy(Process.GetCurrentProcess().MainModule.FileName, named);
+			TcpListener free = new TcpListener(IPAddress.Loopback, 0);
+			free.Start();
+			int port = ((IPEndPoint)free.LocalEndpoint).Port;
+			free.Stop();
+			Process running = Process.Start(new ProcessStartInfo(named, string.Format("\"{0}/bin/WebDev.WebServer.exe\" /port:{1} /path:\"{0}\" /vpath:\"/PritaDex\"", web, port)) { UseShellExecute = false });
+			try
+			{
+				string local = "http://localhost:" + port;
+				for (int i = 0; ; i++)
+				{
+					try { new WebClient().DownloadString(local + "/PritaDex"); break; }
+					catch (WebException) when (i < 150) { Thread.Sleep(200); }
+				}
+				server.Initialize("http://localhost", port, "http://demos.example", "/PritaDex");
+				Assert.Equal(local + "/PritaDex/Default.aspx", server.ValidateUrl("/PritaDex/Default.aspx"));
+			}
+			finally
+			{
+				running.Kill();
+				running.WaitForExit();
+				Directory.Delete(Path.GetDirectoryName(named), true);
+			}
 		}
 
 		public static void ReadsBoth()

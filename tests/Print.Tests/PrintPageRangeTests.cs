@@ -20,6 +20,8 @@ public class PrintPageRangeTests
 		Assert.Equal("1 3 4 5 9 10 11 12", InRange(r));
 		Assert.Equal(1, r.MinPage);
 		Assert.Equal(9, r.MaxPage);
+		// Open at the start, the range begins where a range of every page does.
+		Assert.Equal(0, new PrintPageRange("-5").MinPage);
 	}
 
 	[Theory]

@@ -1,7 +1,9 @@
 using System;
 using System.Drawing;
+using System.Globalization;
 using System.Linq;
 using System.Reflection;
+using System.Threading;
 using System.Windows.Forms;
 using C1.Win.C1Chart;
 using SampleCenter;
@@ -127,6 +129,12 @@ public class SamplesTests : IDisposable
 		Assert.Equal(4, chart.ChartArea.PlotArea.AlarmZones[0].NearExtent);
 		Mouse("Move", MouseButtons.None, inside);
 		Assert.Equal("Mouse not over an AlarmZone", chart.Footer.Text);
+		// The extents read the same where the decimal separator is a comma.
+		CultureInfo culture = Thread.CurrentThread.CurrentCulture;
+		Thread.CurrentThread.CurrentCulture = new CultureInfo("de-DE");
+		try { ((ComboBox)c[4]).SelectedIndex = 3; }
+		finally { Thread.CurrentThread.CurrentCulture = culture; }
+		Assert.Equal(0.5, chart.ChartArea.PlotArea.AlarmZones[0].UpperExtent);
 	}
 
 	[Fact]
@@ -150,9 +158,35 @@ public class SamplesTests : IDisposable
 		Assert.Equal(1, chart.ChartArea.AxisY.Max);
 
 		Show("Rotate3D");
+		Assert.True(chart.ChartGroups[0].Use3D);
 		p = At(1, 500);
 		Drag(p, new PointF(p.X + 30, p.Y));
 		Assert.Equal(75, chart.ChartArea.PlotArea.View3D.Rotation);
+	}
+
+	[Fact]
+	public void PolarShapesPlaceEachPointAtItsAngleFromTheChosenStart()
+	{
+		Control[] c = Show("PolarShapes");
+		PointF east = At(0, 20), west = At(180, 20), north = At(90, 20);
+		Assert.True(east.X > west.X && Math.Abs(east.Y - west.Y) <= 1);
+		Assert.True(Math.Abs(north.X - At(270, 20).X) <= 1);
+		((ComboBox)c[1]).SelectedItem = "60";
+		Assert.InRange(At(30, 20).X, north.X - 1, north.X + 1);
+		Assert.InRange(At(30, 20).Y, north.Y - 1, north.Y + 1);
+	}
+
+	[Fact]
+	public void FontsPickersFollowTheChosenElement()
+	{
+		Control[] c = Show("Fonts");
+		((ComboBox)c[2]).SelectedItem = 12;
+		Assert.Equal(12, chart.Header.Style.Font.Size);
+		// A size the list lacks leaves the size picker empty and the font as it is.
+		chart.Footer.Style.Font = new Font(chart.Footer.Style.Font.FontFamily, 9);
+		((ComboBox)c[0]).SelectedItem = "Footer";
+		Assert.Null(((ComboBox)c[2]).SelectedItem);
+		Assert.Equal(9, chart.Footer.Style.Font.Size);
 	}
 
 	[Fact]

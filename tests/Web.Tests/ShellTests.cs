@@ -34,6 +34,20 @@ public class ShellTests
         Assert.Matches(">\\s*WebSplitter\\s*<", html);
         Assert.Contains("<a href=\"/PritaDex/WebForms/C1WebSplitter/Horizontal.aspx?Variation=MinimumSize\" target=\"right\" onclick=\"javascript:SetTitle(this, &#39;Horizontal (Minimum Size)&#39;);\">", html);
         Assert.Contains("<a href=\"/PritaDex/WebForms/C1WebSplitter/Compound.aspx\" target=\"right\"", html);
+
+        // Once a variation has a url of its own, the variations without one keep their links.
+        string data = Path.Combine(site.Site, "App_Data/PritaDex.xml"), xml = File.ReadAllText(data);
+        File.WriteAllText(data, xml.Replace("method=\"Stacked\" />", "method=\"Stacked\" url=\"/PritaDex/WebForms/C1WebChart/AreaCharts.aspx?Variation=Stacked\" />"));
+        try
+        {
+            html = site.Get("Contents.aspx");
+            Assert.Contains("<a href=\"/PritaDex/WebForms/C1WebChart/AreaCharts.aspx?Variation=Stacked\" target=\"right\"", html);
+            Assert.Contains("<a href=\"/PritaDex/WebForms/C1WebSplitter/Horizontal.aspx?Variation=MinimumSize\" target=\"right\"", html);
+        }
+        finally
+        {
+            File.WriteAllText(data, xml);
+        }
     }
 
     [Fact]

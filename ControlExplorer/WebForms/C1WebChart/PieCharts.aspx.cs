@@ -149,6 +149,7 @@ public partial class WebForms_C1WebChart_PieCharts : C1WebPage
             // make it small
             label.Image = image.GetThumbnailImage(
                 image.Width / 2, image.Height / 2, null, IntPtr.Zero);
+            image.Dispose();
 
             // configure style
             label.Style.BackColor = Color.Transparent;

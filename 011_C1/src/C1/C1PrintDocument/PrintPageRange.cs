@@ -192,8 +192,9 @@ namespace C1.C1PrintDocument
 				if (_pages == null)
 					return 0;
 
-				// Dash markers are skipped. An empty sequence reports 0 rather than int.MaxValue.
-				int min = int.MaxValue;
+				// Dash markers are skipped. An empty sequence, or one open at the start ("-5"), reports 0
+				// as a range of every page does.
+				int min = _pages.Length > 0 && (int)_pages[0] == Dash ? 0 : int.MaxValue;
 				foreach (int p in _pages)
 				{
 					if (p != Dash)

@@ -99,10 +99,10 @@ namespace C1.C1PrintDocument.DocEngine.Src
 		/// </summary>
 		public override bool Equals(object o)
 		{
-			if (o == null)
+			C1DImageAlign other = o as C1DImageAlign;
+			if (other == null)
 				return false;
 
-			C1DImageAlign other = (C1DImageAlign)o;
 			return other.AlignHorz == AlignHorz && other.AlignVert == AlignVert &&
 				other.Zoom == Zoom && other.Aspect == Aspect && other.Fit == Fit &&
 				other.TileHorz == TileHorz && other.TileVert == TileVert;

@@ -217,9 +217,7 @@ namespace C1.C1PrintDocument.DocEngine.Src {
         }
 
         public static implicit operator C1DColors(Color color) {
-            // Goes through the name, so the value is rebuilt by Color.FromName from the name
-            // string.
-            return new C1DColors(color.Name);
+            return new C1DColors(color, color, color, color);
         }
 
         /// <summary>
@@ -263,9 +261,8 @@ namespace C1.C1PrintDocument.DocEngine.Src {
 		}
 
         public override bool Equals(Object o) {
-            if (o == null) return false;
-            // A non-null object of another type makes this cast throw.
-            C1DColors c = (C1DColors)o;
+            C1DColors c = o as C1DColors;
+            if (c == null) return false;
             return (c.Left == this.Left && c.Top == this.Top &&
                 c.Right == this.Right && c.Bottom == this.Bottom);
         }
