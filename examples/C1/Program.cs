@@ -1,4 +1,4 @@
-// Example of the 011_C1 library: a page range, a type looked up by name, C1Stack and Pair, and the HighlightingToolBar.
+// Example of the C1 library (src/C1, src/LanleTo): a page range, a type looked up by name, C1Stack and Pair, and the HighlightingToolBar.
 using System;
 using System.Drawing;
 using System.Windows.Forms;
