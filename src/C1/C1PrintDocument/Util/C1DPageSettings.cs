@@ -139,12 +139,11 @@ namespace C1.C1PrintDocument.Util
                     System.Text.UnicodeEncoding un = new System.Text.UnicodeEncoding();
                     
                     PageSettings ps = ((C1DPageSettings)o).PageSettings;
-                    string s = "color:" + ps.Color.ToString() + ";landscape:" + ps.Landscape.ToString() +
+                    return "color:" + ps.Color.ToString() + ";landscape:" + ps.Landscape.ToString() +
                         ";margins:" + ps.Margins.Left.ToString() + "," + ps.Margins.Top.ToString() + "," +
                         ps.Margins.Right.ToString() + "," + ps.Margins.Bottom.ToString() + 
                         ";papersize:" + ps.PaperSize.Width.ToString() + "," + ps.PaperSize.Height.ToString() + ","
                         + Convert.ToBase64String(un.GetBytes(ps.PaperSize.PaperName));
-                    return s;
                 }
                 catch
                 {

@@ -99,8 +99,7 @@ namespace C1.Win.Misc
 				bool overHighlighted = false;
 				if (_highlightedButton != null)
 				{
-					Rectangle r = _highlightedButton.Rectangle;
-					overHighlighted = r.Contains(e.X, e.Y);
+					overHighlighted = _highlightedButton.Rectangle.Contains(e.X, e.Y);
 				}
 				if (!overHighlighted)
 				{

@@ -110,8 +110,8 @@ namespace C1.C1PrintDocument.DocEngine.Src
 
 		public override int GetHashCode()
 		{
-			return	((object) _alignHorz).GetHashCode() ^
-					((object) _alignVert).GetHashCode() ^
+			return	_alignHorz.GetHashCode() ^
+					_alignVert.GetHashCode() ^
 					 _zoom.GetHashCode() ^
 					 _aspect.GetHashCode() ^
 					 _fit.GetHashCode() ^

@@ -64,8 +64,7 @@ namespace C1.C1PrintDocument.DocEngine.Src {
             if (str.Length == 0) return;
             // Splitting never trims, so spaces around commas reach the LengthInUnits conversion.
             String[] args = str.Split(XmlMisc.PositionalDelimChars);
-            int count = args.Length;
-            switch (count) {
+            switch (args.Length) {
             case 1:_top = (LengthInUnits)args[0];
                 _right = (LengthInUnits)args[0];
                 _bottom = (LengthInUnits)args[0];
@@ -179,8 +178,7 @@ namespace C1.C1PrintDocument.DocEngine.Src {
 		public C1DColors(String str) {
             if (str.Length == 0) return;
             String[] args = str.Split(XmlMisc.PositionalDelimChars);
-            int count = args.Length;
-            switch (count) {
+            switch (args.Length) {
             // Color.FromName does not throw on unknown names, so a misspelled name yields an
             // unknown color rather than an error.
             case 1:_top = Color.FromName(args[0]);
