@@ -18,7 +18,7 @@ namespace C1.C1PrintDocument
 		/// Marker stored between two page numbers to mean "through". It is int.MinValue, so it
 		/// never equals a real page number and never raises the maximum.
 		/// </summary>
-		public const int Dash		= -0x7FFFFFFF - 1;
+		public const int Dash		= int.MinValue;
 
 		/// <summary>
 		/// Flat sequence of page numbers and Dash markers. For example, "1,3-5,9-" is stored as 1,
