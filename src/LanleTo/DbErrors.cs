@@ -38,13 +38,13 @@ namespace LanleTo
 					MethodInfo	m = type.GetMethod("FromDataItem", new Type[] {typeof(object)});
 					if (m != null)
 					{
-						object	 obj;
+						object	 c1DataRow;
 
-						obj = m.Invoke(null, new object[] {row});
-						if (obj != null)
+						c1DataRow = m.Invoke(null, new object[] {row});
+						if (c1DataRow != null)
 						{
-							m = obj.GetType().GetMethod("SetFieldError", new Type[] {typeof(string), typeof(string)});
-							m.Invoke(obj, new object[] {fieldName, errorText});
+							m = c1DataRow.GetType().GetMethod("SetFieldError", new Type[] {typeof(string), typeof(string)});
+							m.Invoke(c1DataRow, new object[] {fieldName, errorText});
 							return true;
 						}
 					}
@@ -75,13 +75,13 @@ namespace LanleTo
 					MethodInfo	m = type.GetMethod("FromDataItem", new Type[] {typeof(object)});
 					if (m != null)
 					{
-						object	 obj;
+						object	 c1DataRow;
 
-						obj = m.Invoke(null, new object[] {row});
-						if (obj != null)
+						c1DataRow = m.Invoke(null, new object[] {row});
+						if (c1DataRow != null)
 						{
-							m = obj.GetType().GetMethod("SetFieldError", new Type[] {typeof(int), typeof(string)});
-							m.Invoke(obj, new object[] {fieldIndex, errorText});
+							m = c1DataRow.GetType().GetMethod("SetFieldError", new Type[] {typeof(int), typeof(string)});
+							m.Invoke(c1DataRow, new object[] {fieldIndex, errorText});
 							return true;
 						}
 					}
@@ -112,14 +112,14 @@ namespace LanleTo
 					MethodInfo	m = type.GetMethod("FromDataItem", new Type[] {typeof(object)});
 					if (m != null)
 					{
-						object			obj;
+						object			c1DataRow;
 						PropertyInfo	p;
 
-						obj = m.Invoke(null, new object[] {row});
-						if (obj != null)
+						c1DataRow = m.Invoke(null, new object[] {row});
+						if (c1DataRow != null)
 						{
-							p = obj.GetType().GetProperty("RowError");
-							p.SetValue(obj, errorText, new Object[] {});
+							p = c1DataRow.GetType().GetProperty("RowError");
+							p.SetValue(c1DataRow, errorText, new Object[] {});
 							return true;
 						}
 					}
