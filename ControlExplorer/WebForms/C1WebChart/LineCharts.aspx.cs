@@ -44,11 +44,11 @@ public partial class WebForms_C1WebChart_LineCharts : C1WebPage
 
         // The inherited ChartGroup.ChartData.SeriesList collection contains the series
         // that C1WebChart will display.
-        ChartDataSeriesCollection coll = group.ChartData.SeriesList;
-        foreach (ChartDataSeries chartData in coll)
+        ChartDataSeriesCollection seriesList = group.ChartData.SeriesList;
+        foreach (ChartDataSeries series in seriesList)
         {
             // Apply the fit parameter value to the series.
-            chartData.FitType = fit;
+            series.FitType = fit;
         }
     }
 
@@ -56,28 +56,28 @@ public partial class WebForms_C1WebChart_LineCharts : C1WebPage
     void ConfigureSymbols(bool lines)
     {
         ChartGroup group = C1WebChart1.ChartGroups.Group0;
-        ChartDataSeriesCollection coll = group.ChartData.SeriesList;
+        ChartDataSeriesCollection seriesList = group.ChartData.SeriesList;
         int n = 0; // counter
         // There are only four shapes, so a fifth series would make shapes[n++] throw
         // IndexOutOfRangeException.
         SymbolShapeEnum[] shapes = new SymbolShapeEnum[4] {
 			SymbolShapeEnum.Dot, SymbolShapeEnum.Box,
 			SymbolShapeEnum.Diamond, SymbolShapeEnum.Tri };
-        foreach (ChartDataSeries chartData in coll)
+        foreach (ChartDataSeries series in seriesList)
         {
             // Assign a symbol to this series.
-            chartData.SymbolStyle.Shape = shapes[n++];
+            series.SymbolStyle.Shape = shapes[n++];
 
             // Keeping lines sets a thin gray line so the symbols stand out. Removing them sets
             // only the pattern to None and leaves the symbols.
             if(lines) // keep lines
             {
-                chartData.LineStyle.Color = System.Drawing.Color.Gray;
-                chartData.LineStyle.Thickness = 1;
+                series.LineStyle.Color = System.Drawing.Color.Gray;
+                series.LineStyle.Thickness = 1;
             }
             else // remove lines
             {
-                chartData.LineStyle.Pattern = C1.Win.C1Chart.LinePatternEnum.None;
+                series.LineStyle.Pattern = C1.Win.C1Chart.LinePatternEnum.None;
             }
         }
     }

@@ -34,20 +34,20 @@ public partial class WebForms_C1WebChart_PieCharts : C1WebPage
         ChartGroup group = chart.ChartGroups.Group0;
 
         // translate pie/doughnut index to series index
-        ChartDataSeriesCollection list = group.ChartData.SeriesList;
+        ChartDataSeriesCollection seriesList = group.ChartData.SeriesList;
         // In exclusive mode every series is visited, so any earlier explosion is cleared.
         // Otherwise only the target series changes and the loop stops there.
-        for (int i = 0; i < list.Count; i++)
+        for (int i = 0; i < seriesList.Count; i++)
         {
             if (exclusive) // zero other slices
             {
                 // An out-of-range series index sets nothing here, so exclusive mode then leaves
                 // every slice at zero offset.
-                list[i].Offset = (i == series) ? offset : 0;
+                seriesList[i].Offset = (i == series) ? offset : 0;
             }
             else if (i == series) // keep others
             {
-                list[i].Offset = offset;
+                seriesList[i].Offset = offset;
                 break;
             }
         }
@@ -63,16 +63,16 @@ public partial class WebForms_C1WebChart_PieCharts : C1WebPage
         style.Border.BorderStyle = BorderStyleEnum.Solid;
 
         // get chart series
-        ChartDataSeriesCollection list = chart.ChartGroups[0].ChartData.SeriesList;
+        ChartDataSeriesCollection seriesList = chart.ChartGroups[0].ChartData.SeriesList;
         // One label per series, placed on its first point, because each slice of the single pie is
         // the first value of its series.
-        for (int i = 0; i < list.Count; i++)
+        for (int i = 0; i < seriesList.Count; i++)
         {
             // create a new label
             C1.Win.C1Chart.Label label = chart.ChartLabels.LabelsCollection.AddNewLabel();
             // C0 formats the value as currency with no decimals in the server's current culture,
             // so 1234.5 shows as $1,235 under en-US.
-            label.Text = string.Format("{0:C0}", list[i].Y[0]);
+            label.Text = string.Format("{0:C0}", seriesList[i].Y[0]);
             label.Compass = LabelCompassEnum.East;
             label.Offset = 20;
             label.Connected = true;
