@@ -21,10 +21,7 @@ namespace ControlExplorer.C1WebGrid {
 		/// Runs for every item created, but only the pager row is restyled.
 		/// </summary>
 		protected void C1WebGrid1_ItemCreated(object sender, C1ItemEventArgs e) {
-			C1ListItemType type;
-			type = e.Item.ItemType;
-
-			if(type == C1ListItemType.Pager) {
+			if(e.Item.ItemType == C1ListItemType.Pager) {
 				// The pager row's first control is expected to be the cell that holds the page
 				// links.
 				TableCell cell = e.Item.Controls[0] as TableCell;
