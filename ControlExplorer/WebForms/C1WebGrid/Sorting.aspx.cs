@@ -28,21 +28,21 @@ namespace ControlExplorer.C1WebGrid {
 				// Steps by two to skip the separator controls placed between page entries.
 				for (int i = 0; i < cell.Controls.Count; i += 2)
 				{
-					object obj = cell.Controls[i];
+					object control = cell.Controls[i];
 					
 					// Page numbers render as link buttons during postback and as hyperlinks
 					// otherwise; both get wrapped in brackets, so "3" becomes "[ 3 ]".
-					if (obj is LinkButton)
+					if (control is LinkButton)
 					{
-						LinkButton btn = (LinkButton)obj;
+						LinkButton btn = (LinkButton)control;
 						btn.Text = "[ " + btn.Text + " ]";
-					} else if (obj is HyperLink) {
-						HyperLink link = (HyperLink)obj;
+					} else if (control is HyperLink) {
+						HyperLink link = (HyperLink)control;
 						link.Text = "[ " + link.Text + " ]";
 					} else {
 						// Any other control is taken to be the label for the current page, so "2"
 						// becomes "Page 2".
-						Label label = (Label) obj;
+						Label label = (Label) control;
 						label.Text = "Page " + label.Text;	
 					}
 					
