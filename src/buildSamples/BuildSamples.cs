@@ -392,8 +392,7 @@ namespace buildSamples
                 MethodInfo m;
 	            foreach(string arg in args)
 		        {
-			        string entry = arg;
-			        lower = entry.ToLower();
+			        lower = arg.ToLower();
 
 			        // Arguments match case-insensitively; an unknown word that is not "target=" is
 			        // taken as a configuration name.
@@ -424,7 +423,7 @@ namespace buildSamples
                             break;
 				        default:
 				        if( lower.StartsWith( "target=" ) )
-					        opts.defTarget = entry.Substring( 7 );
+					        opts.defTarget = arg.Substring( 7 );
 				        else
 					        opts.addConfig( lower );
 				        break;
