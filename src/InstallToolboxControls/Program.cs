@@ -42,8 +42,7 @@ namespace InstallToolboxControls
     {
       // Nothing is done unless this key exists under HKLM; it is opened for writing, so the check
       // fails without write access as well.
-      bool b = FindKey("SOFTWARE\\Microsoft\\VSA\\8.0\\");
-      if (b == false)
+      if (FindKey("SOFTWARE\\Microsoft\\VSA\\8.0\\") == false)
         return;
 
       Program dte = new Program();
@@ -374,14 +373,13 @@ namespace InstallToolboxControls
       // ToolBox.
       Window toolboxWindow = dte.Windows.Item("{B1E99781-AB81-11D0-B683-00AA00A3EE26}");
       ToolBox toolBox = (ToolBox)toolboxWindow.Object;
-      string tabName = name;
       ToolBoxTab c1Tab = null;
       int tabCount = toolBox.ToolBoxTabs.Count;
       // The tabs are indexed from 1 to Count.
       for (int i = 1; i <= tabCount; i++)
       {
         ToolBoxTab tab = toolBox.ToolBoxTabs.Item(i);
-        if (tab.Name == tabName)
+        if (tab.Name == name)
         {
           c1Tab = tab;
           break;
@@ -389,7 +387,7 @@ namespace InstallToolboxControls
       }
       if (c1Tab == null)
       {
-        c1Tab = toolBox.ToolBoxTabs.Add(tabName);
+        c1Tab = toolBox.ToolBoxTabs.Add(name);
       }
 
       c1Tab.Activate();
@@ -398,7 +396,7 @@ namespace InstallToolboxControls
       // path added to the tab.
       for (int i = 2; i < args.Length; i++)
       {
-        c1Tab.ToolBoxItems.Add(tabName, args[i], vsToolBoxItemFormat.vsToolBoxItemFormatDotNETComponent);
+        c1Tab.ToolBoxItems.Add(name, args[i], vsToolBoxItemFormat.vsToolBoxItemFormatDotNETComponent);
       }
       dte.Solution.Close(false);
       System.Runtime.InteropServices.Marshal.ReleaseComObject(dte);
@@ -470,7 +468,7 @@ namespace InstallToolboxControls
     {
       IOleMessageFilter oldFilter;
       // The previous filter is not kept; Revoke installs null rather than restoring it.
-      Program.CoRegisterMessageFilter((Program)this, out oldFilter);
+      Program.CoRegisterMessageFilter(this, out oldFilter);
     }
     void Revoke()
     {
