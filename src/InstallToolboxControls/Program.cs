@@ -45,10 +45,10 @@ namespace InstallToolboxControls
       if (FindKey("SOFTWARE\\Microsoft\\VSA\\8.0\\") == false)
         return;
 
-      Program dte = new Program();
+      Program messageFilter = new Program();
       // The message filter is registered before any DTE call so rejected calls from the busy IDE
       // are retried instead of failing, and it is revoked after all DTE work.
-      dte.Register();
+      messageFilter.Register();
 
       // Any other switch combination, or fewer than two arguments, does nothing beyond registering
       // and revoking the filter.
@@ -83,7 +83,7 @@ namespace InstallToolboxControls
         }
       }
 
-      dte.Revoke();
+      messageFilter.Revoke();
       // Collecting and running finalizers releases remaining runtime callable wrappers so the DTE
       // instance can shut down.
       GC.Collect();
@@ -115,9 +115,9 @@ namespace InstallToolboxControls
       }
     }
 
-    static bool FindKey(string p)
+    static bool FindKey(string keyPath)
     {
-      RegistryKey regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(p, true);
+      RegistryKey regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(keyPath, true);
       if (regKey != null)
       {
         regKey.Close();
@@ -429,7 +429,7 @@ namespace InstallToolboxControls
       if (c1Tab != null)
       {
         c1Tab.Activate();
-        string[] dllNames = new string[7];
+        string[] itemNames = new string[7];
         int dllNameIndex = 0;
         string dllName;
         for (int i = 2; i < args.Length; i++)
@@ -440,14 +440,14 @@ namespace InstallToolboxControls
           dllNameIndex++;
           dllName = args[i].Substring(dllNameIndex);
           // An unknown file name yields seven nulls, and the loop below then matches nothing.
-          dllNames = C1ToolboxNames(dllName);
+          itemNames = C1ToolboxNames(dllName);
           // Any COM failure while removing items or deleting the tab is swallowed, so the
           // remaining assemblies are still processed.
           try
           {
-            for (int j = 0; j < dllNames.Length; j++)
+            for (int j = 0; j < itemNames.Length; j++)
             {
-              RemoveToolboxItem(c1Tab, dllNames[j]);
+              RemoveToolboxItem(c1Tab, itemNames[j]);
             }
 
             // A count of 1 is taken as empty because the tab is treated as still holding one item
