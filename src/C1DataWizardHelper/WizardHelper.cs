@@ -34,10 +34,10 @@ namespace C1DataWizardHelper
 				// The module file name must equal the name passed to Save, so the single module
 				// becomes the saved assembly's manifest module.
 				ModuleBuilder dataClientBuilder = assembly.DefineDynamicModule(name.Name, assemblyFileName);
-				TypeBuilder m_C1DataObjectsAssemblyManager = dataClientBuilder.DefineType("C1DataObjectsAssemblyManager", TypeAttributes.Public);
+				TypeBuilder managerType = dataClientBuilder.DefineType("C1DataObjectsAssemblyManager", TypeAttributes.Public);
 				// CreateType must run before Save, or the type is not completed in the written
 				// library.
-				m_C1DataObjectsAssemblyManager.CreateType();
+				managerType.CreateType();
 				assembly.Save(assemblyFileName);
 			}
 		}
