@@ -42,14 +42,13 @@ namespace InstallToolboxControls
     {
       // Nothing is done unless this key exists under HKLM; it is opened for writing, so the check
       // fails without write access as well.
-      bool b = FindKey("SOFTWARE\\Microsoft\\VSA\\8.0\\");
-      if (b == false)
+      if (FindKey("SOFTWARE\\Microsoft\\VSA\\8.0\\") == false)
         return;
 
-      Program dte = new Program();
+      Program messageFilter = new Program();
       // The message filter is registered before any DTE call so rejected calls from the busy IDE
       // are retried instead of failing, and it is revoked after all DTE work.
-      dte.Register();
+      messageFilter.Register();
 
       // Any other switch combination, or fewer than two arguments, does nothing beyond registering
       // and revoking the filter.
@@ -84,7 +83,7 @@ namespace InstallToolboxControls
         }
       }
 
-      dte.Revoke();
+      messageFilter.Revoke();
       // Collecting and running finalizers releases remaining runtime callable wrappers so the DTE
       // instance can shut down.
       GC.Collect();
@@ -116,9 +115,9 @@ namespace InstallToolboxControls
       }
     }
 
-    static bool FindKey(string p)
+    static bool FindKey(string keyPath)
     {
-      RegistryKey regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(p, true);
+      RegistryKey regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(keyPath, true);
       if (regKey != null)
       {
         regKey.Close();
@@ -374,14 +373,13 @@ namespace InstallToolboxControls
       // ToolBox.
       Window toolboxWindow = dte.Windows.Item("{B1E99781-AB81-11D0-B683-00AA00A3EE26}");
       ToolBox toolBox = (ToolBox)toolboxWindow.Object;
-      string tabName = name;
       ToolBoxTab c1Tab = null;
       int tabCount = toolBox.ToolBoxTabs.Count;
       // The tabs are indexed from 1 to Count.
       for (int i = 1; i <= tabCount; i++)
       {
         ToolBoxTab tab = toolBox.ToolBoxTabs.Item(i);
-        if (tab.Name == tabName)
+        if (tab.Name == name)
         {
           c1Tab = tab;
           break;
@@ -389,7 +387,7 @@ namespace InstallToolboxControls
       }
       if (c1Tab == null)
       {
-        c1Tab = toolBox.ToolBoxTabs.Add(tabName);
+        c1Tab = toolBox.ToolBoxTabs.Add(name);
       }
 
       c1Tab.Activate();
@@ -398,7 +396,7 @@ namespace InstallToolboxControls
       // path added to the tab.
       for (int i = 2; i < args.Length; i++)
       {
-        c1Tab.ToolBoxItems.Add(tabName, args[i], vsToolBoxItemFormat.vsToolBoxItemFormatDotNETComponent);
+        c1Tab.ToolBoxItems.Add(name, args[i], vsToolBoxItemFormat.vsToolBoxItemFormatDotNETComponent);
       }
       dte.Solution.Close(false);
       System.Runtime.InteropServices.Marshal.ReleaseComObject(dte);
@@ -431,7 +429,7 @@ namespace InstallToolboxControls
       if (c1Tab != null)
       {
         c1Tab.Activate();
-        string[] dllNames = new string[7];
+        string[] itemNames = new string[7];
         int dllNameIndex = 0;
         string dllName;
         for (int i = 2; i < args.Length; i++)
@@ -442,14 +440,14 @@ namespace InstallToolboxControls
           dllNameIndex++;
           dllName = args[i].Substring(dllNameIndex);
           // An unknown file name yields seven nulls, and the loop below then matches nothing.
-          dllNames = C1ToolboxNames(dllName);
+          itemNames = C1ToolboxNames(dllName);
           // Any COM failure while removing items or deleting the tab is swallowed, so the
           // remaining assemblies are still processed.
           try
           {
-            for (int j = 0; j < dllNames.Length; j++)
+            for (int j = 0; j < itemNames.Length; j++)
             {
-              RemoveToolboxItem(c1Tab, dllNames[j]);
+              RemoveToolboxItem(c1Tab, itemNames[j]);
             }
 
             // A count of 1 is taken as empty because the tab is treated as still holding one item
@@ -470,7 +468,7 @@ namespace InstallToolboxControls
     {
       IOleMessageFilter oldFilter;
       // The previous filter is not kept; Revoke installs null rather than restoring it.
-      Program.CoRegisterMessageFilter((Program)this, out oldFilter);
+      Program.CoRegisterMessageFilter(this, out oldFilter);
     }
     void Revoke()
     {
