@@ -40,81 +40,81 @@ using C1.Web.Command;
         /// Copies the text of the first attribute whose exact type is the requested one into the
         /// tab caption.
         /// </summary>
-        private static void LookupAttributeType( object[] attributes, C1WebTabStripItem literal, Type type )
+        private static void LookupAttributeType( object[] attributes, C1WebTabStripItem item, Type type )
         {
             for ( int i = 0; i < attributes.Length; i++ )
             {
-                DescriptionAttribute @attr = attributes[i] as DescriptionAttribute;
+                DescriptionAttribute attribute = attributes[i] as DescriptionAttribute;
                 // Exact type match is required, since both custom attributes derive from
                 // DescriptionAttribute and an "is" test would let a plain [Description] or the
                 // other kind match.
-                if ( @attr != null && @attr.GetType() == type )
+                if ( attribute != null && attribute.GetType() == type )
                 {
                     // The first matching attribute wins; with AllowMultiple=false there is at most
                     // one of each kind per target. If none matches, Text is left unchanged.
-                    literal.Text = @attr.Description;
+                    item.Text = attribute.Description;
                     break;
                 }
             }
         }
 
         // Get the attribute from the page
-        private static void GetAttribute( Control container, C1WebTabStripItem literal, Type type )
+        private static void GetAttribute( Control container, C1WebTabStripItem item, Type type )
         {
             // Reads from the BindingContainer's type, not the control's own type, so a control
             // nested in a template still finds the page's attributes; inherit=true also picks up
             // attributes declared on base page classes.
             object[] attrs = container.BindingContainer.GetType().GetCustomAttributes( typeof( DescriptionAttribute ), true );
-            LookupAttributeType( attrs, literal, type );
+            LookupAttributeType( attrs, item, type );
         }
 
         // Get the attribute from the method being viewed
-        private static void GetAttribute( MethodInfo info, C1WebTabStripItem literal, Type type )
+        private static void GetAttribute( MethodInfo info, C1WebTabStripItem item, Type type )
         {
             // Method attributes are read without inheritance, so an override does not pick up
             // notes declared on the base method.
             object[] attrs = info.GetCustomAttributes( false );
-            LookupAttributeType( attrs, literal, type );
+            LookupAttributeType( attrs, item, type );
         }
 
         /// <summary>
         /// Gets the description from the current page via the custom attribute "Description".
         /// </summary>
         /// <param name="container">The container.</param>
-        /// <param name="literal">The literal.</param>
-        public static void GetDescription( Control container, C1WebTabStripItem literal )
+        /// <param name="item">The tab strip item.</param>
+        public static void GetDescription( Control container, C1WebTabStripItem item )
         {
-            GetAttribute( container, literal, typeof( C1DescriptionAttribute ) );
+            GetAttribute( container, item, typeof( C1DescriptionAttribute ) );
         }
 
         /// <summary>
         /// Gets the instructions from the current page via the custom attribute "Instructions".
         /// </summary>
         /// <param name="container">The container.</param>
-        /// <param name="literal">The literal.</param>
-        public static void GetInstructions( Control container, C1WebTabStripItem literal )
+        /// <param name="item">The tab strip item.</param>
+        public static void GetInstructions( Control container, C1WebTabStripItem item )
         {
-            GetAttribute( container, literal, typeof( C1InstructionsAttribute ) );
+            GetAttribute( container, item, typeof( C1InstructionsAttribute ) );
         }
 
         /// <summary>
         /// Gets the description from the method being viewed.
         /// </summary>
         /// <param name="info">The info.</param>
-        /// <param name="literal">The literal.</param>
-        public static void GetDescription( MethodInfo info, C1WebTabStripItem literal )
+        /// <param name="item">The tab strip item.</param>
+        public static void GetDescription( MethodInfo info, C1WebTabStripItem item )
         {
-            GetAttribute( info, literal, typeof( C1DescriptionAttribute ) );
+            GetAttribute( info, item, typeof( C1DescriptionAttribute ) );
         }
 
         /// <summary>
         /// Gets the instructions from the method being viewed.
         /// </summary>
         /// <param name="info">The info.</param>
-        /// <param name="literal">The literal.</param>
-        public static void GetInstructions( MethodInfo info, C1WebTabStripItem literal )
+        /// <param name="item">The tab strip item.</param>
+        public static void GetInstructions( MethodInfo info, C1WebTabStripItem item )
         {
-            GetAttribute( info, literal, typeof( C1InstructionsAttribute ) );
+            GetAttribute( info, item, typeof( C1InstructionsAttribute ) );
         }
 
         /// <summary>
@@ -124,13 +124,13 @@ using C1.Web.Command;
         {
             for ( int i = 0; i < attributes.Length; i++ )
             {
-                DescriptionAttribute @attr = attributes[i] as DescriptionAttribute;
-                if ( @attr != null && @attr.GetType() == type )
+                DescriptionAttribute attribute = attributes[i] as DescriptionAttribute;
+                if ( attribute != null && attribute.GetType() == type )
                 {
                     // Only double quotes are escaped because the value sits inside a double-quoted
                     // attribute; other markup characters are written as they stand. The hidden
                     // input reuses the literal's ID so client script can find the text by that id.
-                    string script = string.Format( "<input type=\"hidden\" id=\"{0}\" value=\"{1}\"/>", literal.ID, @attr.Description.Replace( "\"", "&quot;" ) );
+                    string script = string.Format( "<input type=\"hidden\" id=\"{0}\" value=\"{1}\"/>", literal.ID, attribute.Description.Replace( "\"", "&quot;" ) );
                     literal.Text = script;
                     break;
                 }
