@@ -130,8 +130,7 @@ using C1.Web.Command;
                     // Only double quotes are escaped because the value sits inside a double-quoted
                     // attribute; other markup characters are written as they stand. The hidden
                     // input reuses the literal's ID so client script can find the text by that id.
-                    string script = string.Format( "<input type=\"hidden\" id=\"{0}\" value=\"{1}\"/>", literal.ID, attribute.Description.Replace( "\"", "&quot;" ) );
-                    literal.Text = script;
+                    literal.Text = string.Format( "<input type=\"hidden\" id=\"{0}\" value=\"{1}\"/>", literal.ID, attribute.Description.Replace( "\"", "&quot;" ) );
                     break;
                 }
             }

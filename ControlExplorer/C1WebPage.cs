@@ -14,8 +14,7 @@ using System.Web.Configuration;
             if( hostWinForms )
             {
                 // Must run in PreInit, the last point where MasterPageFile may be changed.
-                string masterFilePath = MasterPageFile.Replace( "MasterPage", "BlankPage" );
-                this.MasterPageFile = masterFilePath;
+                this.MasterPageFile = MasterPageFile.Replace( "MasterPage", "BlankPage" );
             }
 
             base.OnPreInit( e );
