@@ -86,9 +86,9 @@ public class Contents : System.Web.UI.Page
         C1.Web.Command.C1WebTreeView tree = new C1.Web.Command.C1WebTreeView();
         tree.LoadLayout(this.Page.MapPath("~/App_Data/C1WebTreeView.xml"));
 
-        C1.Web.Command.C1WebContentItem c = new C1.Web.Command.C1WebContentItem();
-        group.Items.Add(c);
-        c.Add(tree);
+        C1.Web.Command.C1WebContentItem contentItem = new C1.Web.Command.C1WebContentItem();
+        group.Items.Add(contentItem);
+        contentItem.Add(tree);
 
         row["node"] = tree;
         return tree;

@@ -56,11 +56,11 @@ public class MasterPage : System.Web.UI.MasterPage
             AdjustItemStyle(group.MouseOverInactiveHeaderStyle, image);
         }
 
-        C1WebTabStripItem item1 = C1WebTabStrip1.Groups[0].Items[0] as C1WebTabStripItem;
-        C1WebTabStripItem item2 = C1WebTabStrip1.Groups[1].Items[0] as C1WebTabStripItem;
+        C1WebTabStripItem descriptionItem = C1WebTabStrip1.Groups[0].Items[0] as C1WebTabStripItem;
+        C1WebTabStripItem instructionsItem = C1WebTabStrip1.Groups[1].Items[0] as C1WebTabStripItem;
 
-        C1WebAttributes.GetDescription(this, item1);
-        C1WebAttributes.GetInstructions(this, item2);
+        C1WebAttributes.GetDescription(this, descriptionItem);
+        C1WebAttributes.GetInstructions(this, instructionsItem);
 
         string variation = Request.QueryString["Variation"];
         if (variation != null && variation.Length > 0)
@@ -72,8 +72,8 @@ public class MasterPage : System.Web.UI.MasterPage
                 System.Reflection.MethodInfo method = FindVariationMethod(ctl, variation);
                 if (method != null)
                 {
-                    C1WebAttributes.GetDescription(method, item1);
-                    C1WebAttributes.GetInstructions(method, item2);
+                    C1WebAttributes.GetDescription(method, descriptionItem);
+                    C1WebAttributes.GetInstructions(method, instructionsItem);
                     method.Invoke(ctl, null);
                 }
             }
@@ -84,11 +84,11 @@ public class MasterPage : System.Web.UI.MasterPage
         }				
 		
 		string filepath = Page.MapPath(Request.Url.AbsolutePath);
-        string filepath2 = filepath + ".cs";
+        string codeFilepath = filepath + ".cs";
 		
-        SyntaxHighlighter sh1 = C1WebTabStrip1.FindControl("SyntaxHighlighterPage") as SyntaxHighlighter;
-        sh1.Text= File.ReadAllText(filepath);
-        SyntaxHighlighter sh2 = C1WebTabStrip1.FindControl("SyntaxHighlighterCode") as SyntaxHighlighter;
-        sh2.Text = System.IO.File.ReadAllText(filepath2);
+        SyntaxHighlighter pageHighlighter = C1WebTabStrip1.FindControl("SyntaxHighlighterPage") as SyntaxHighlighter;
+        pageHighlighter.Text= File.ReadAllText(filepath);
+        SyntaxHighlighter codeHighlighter = C1WebTabStrip1.FindControl("SyntaxHighlighterCode") as SyntaxHighlighter;
+        codeHighlighter.Text = System.IO.File.ReadAllText(codeFilepath);
     }
 }
