@@ -31,8 +31,7 @@ public class BlankPage : System.Web.UI.MasterPage
 	{
 		if (!Page.ClientScript.IsClientScriptIncludeRegistered("C1WebExamples"))
 		{
-			string scriptUrl = ResolveClientUrl("scripts/C1WebExamples.js");
-			Page.ClientScript.RegisterClientScriptInclude("C1WebExamples", scriptUrl);
+			Page.ClientScript.RegisterClientScriptInclude("C1WebExamples", ResolveClientUrl("scripts/C1WebExamples.js"));
 		}
 
 		if (IsPostBack) return;

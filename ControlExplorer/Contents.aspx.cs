@@ -99,8 +99,7 @@ public class Contents : System.Web.UI.Page
         string filepath = this.Page.MapPath("~/App_Data/PritaDex.xml");
         if (!File.Exists(filepath)) return false;
 
-        string content = File.ReadAllText(filepath);
-        StringReader sr = new StringReader(content);
+        StringReader sr = new StringReader(File.ReadAllText(filepath));
 
         DataSet ds = new DataSet();
         ds.ReadXml(sr);

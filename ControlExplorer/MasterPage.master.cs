@@ -39,8 +39,7 @@ public class MasterPage : System.Web.UI.MasterPage
     {
         if (!Page.ClientScript.IsClientScriptIncludeRegistered("C1WebExamples"))
         {
-            string scriptUrl = ResolveClientUrl("scripts/C1WebExamples.js");
-            Page.ClientScript.RegisterClientScriptInclude("C1WebExamples", scriptUrl);
+            Page.ClientScript.RegisterClientScriptInclude("C1WebExamples", ResolveClientUrl("scripts/C1WebExamples.js"));
         }
 
         if (IsPostBack) return;
