@@ -86,9 +86,9 @@ public class Contents : System.Web.UI.Page
         C1.Web.Command.C1WebTreeView tree = new C1.Web.Command.C1WebTreeView();
         tree.LoadLayout(this.Page.MapPath("~/App_Data/C1WebTreeView.xml"));
 
-        C1.Web.Command.C1WebContentItem c = new C1.Web.Command.C1WebContentItem();
-        group.Items.Add(c);
-        c.Add(tree);
+        C1.Web.Command.C1WebContentItem contentItem = new C1.Web.Command.C1WebContentItem();
+        group.Items.Add(contentItem);
+        contentItem.Add(tree);
 
         row["node"] = tree;
         return tree;
@@ -99,8 +99,7 @@ public class Contents : System.Web.UI.Page
         string filepath = this.Page.MapPath("~/App_Data/PritaDex.xml");
         if (!File.Exists(filepath)) return false;
 
-        string content = File.ReadAllText(filepath);
-        StringReader sr = new StringReader(content);
+        StringReader sr = new StringReader(File.ReadAllText(filepath));
 
         DataSet ds = new DataSet();
         ds.ReadXml(sr);
