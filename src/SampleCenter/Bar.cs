@@ -65,13 +65,13 @@ namespace SampleCenter
 			int[] arr3 = new int[] { 1000, 1200, 1400 }; ;
 			// The first series has text X values, while the second uses AutoEnumerate, so its X
 			// values are generated rather than copied.
-			C1.Win.C1Chart.ChartDataSeries series1 = (C1.Win.C1Chart.ChartDataSeries)c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
+			C1.Win.C1Chart.ChartDataSeries series1 = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
 			series1.Label = "2002";
 			series1.FillStyle.Color1 = Palette.Light1;
 			series1.X.CopyDataIn(arr1);
 			series1.Y.CopyDataIn(arr2);
 
-			C1.Win.C1Chart.ChartDataSeries series2 = (C1.Win.C1Chart.ChartDataSeries)c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
+			C1.Win.C1Chart.ChartDataSeries series2 = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
 			series2.Label = "2003";
 			series2.FillStyle.Color1 = Palette.Light2;
 			series2.AutoEnumerate = true;

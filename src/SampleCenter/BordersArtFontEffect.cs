@@ -606,7 +606,7 @@ namespace SampleCenter
 				int alpha = (cb.Checked) ? 64 : 255;
 				foreach(ChartDataSeries dataSeries in dataSeriesCollection)
 				{
-					dataSeries.LineStyle.Color = Color.FromArgb((byte)alpha, dataSeries.LineStyle.Color);
+					dataSeries.LineStyle.Color = Color.FromArgb(alpha, dataSeries.LineStyle.Color);
 				}
 			}
 				// Change fillstyle alpha

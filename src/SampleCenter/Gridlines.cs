@@ -116,16 +116,16 @@ namespace SampleCenter
 			// Major lines are solid black and minor lines gray, so the two grid levels stay
 			// distinguishable when both are shown.
 			c1chart1.ChartArea.AxisX.GridMajor.Visible = true;
-			((ChartLineStyle)c1chart1.ChartArea.AxisX.GridMajor).Color = Color.Black;
-			((ChartLineStyle)c1chart1.ChartArea.AxisX.GridMajor).Pattern = LinePatternEnum.Solid;
+			c1chart1.ChartArea.AxisX.GridMajor.Color = Color.Black;
+			c1chart1.ChartArea.AxisX.GridMajor.Pattern = LinePatternEnum.Solid;
 			c1chart1.ChartArea.AxisX.GridMinor.Visible = true;
-			((ChartLineStyle)c1chart1.ChartArea.AxisX.GridMinor).Color = Color.Gray;
+			c1chart1.ChartArea.AxisX.GridMinor.Color = Color.Gray;
 			c1chart1.ChartArea.AxisY.SetMinMax(-1, 1);
 			c1chart1.ChartArea.AxisY.GridMajor.Visible = true;
-			((ChartLineStyle)c1chart1.ChartArea.AxisY.GridMajor).Color = Color.Black;
-			((ChartLineStyle)c1chart1.ChartArea.AxisY.GridMajor).Pattern = LinePatternEnum.Solid;
+			c1chart1.ChartArea.AxisY.GridMajor.Color = Color.Black;
+			c1chart1.ChartArea.AxisY.GridMajor.Pattern = LinePatternEnum.Solid;
 			c1chart1.ChartArea.AxisY.GridMinor.Visible = true;
-			((ChartLineStyle)c1chart1.ChartArea.AxisY.GridMinor).Color = Color.Gray;
+			c1chart1.ChartArea.AxisY.GridMinor.Color = Color.Gray;
 
 			// synchronize UI with settings
 			CheckBoxXMajor_CheckChanged(_controls[0],EventArgs.Empty);

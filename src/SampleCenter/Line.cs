@@ -54,7 +54,7 @@ namespace SampleCenter
 				y[i] = 2 * (rand.NextDouble() - 0.5);
 			}
 
-			C1.Win.C1Chart.ChartDataSeries s0 = (C1.Win.C1Chart.ChartDataSeries)c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
+			C1.Win.C1Chart.ChartDataSeries s0 = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
 			s0.SymbolStyle.Shape = SymbolShapeEnum.None;
 			s0.LineStyle.Color = Palette.Dark1;
 			s0.LineStyle.Thickness = 2;

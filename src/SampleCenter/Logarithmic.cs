@@ -62,15 +62,15 @@ namespace SampleCenter
 			// as a log scale needs.
 			c1chart1.ChartArea.AxisX.SetMinMax(0.1, 10);
 			c1chart1.ChartArea.AxisX.GridMajor.Visible = true;
-			((ChartLineStyle)c1chart1.ChartArea.AxisX.GridMajor).Color = Color.Black;
+			c1chart1.ChartArea.AxisX.GridMajor.Color = Color.Black;
 			c1chart1.ChartArea.AxisX.GridMinor.Visible = true;
-			((ChartLineStyle)c1chart1.ChartArea.AxisX.GridMinor).Color = Color.Black;
+			c1chart1.ChartArea.AxisX.GridMinor.Color = Color.Black;
 			c1chart1.ChartArea.AxisX.IsLogarithmic = true;
 			c1chart1.ChartArea.AxisY.SetMinMax(0.1, 10);
 			c1chart1.ChartArea.AxisY.GridMajor.Visible = true;
-			((ChartLineStyle)c1chart1.ChartArea.AxisY.GridMajor).Color = Color.Black;
+			c1chart1.ChartArea.AxisY.GridMajor.Color = Color.Black;
 			c1chart1.ChartArea.AxisY.GridMinor.Visible = true;
-			((ChartLineStyle)c1chart1.ChartArea.AxisY.GridMinor).Color = Color.Black;
+			c1chart1.ChartArea.AxisY.GridMinor.Color = Color.Black;
 			c1chart1.ChartArea.AxisY.IsLogarithmic = true;
 		}
 	}

@@ -108,7 +108,7 @@ namespace SampleCenter
 			int iMaxW = s1.Width * 3 / 4;
 			if (rect.Width > iMaxW)
 			{
-				float ratio = (float)iMaxW / (float)rect.Width;
+				float ratio = (float)iMaxW / rect.Width;
 				rect.Width = iMaxW;
 				rect.Height = (int)(rect.Height * ratio);
 			}

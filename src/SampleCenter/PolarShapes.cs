@@ -119,9 +119,8 @@ namespace SampleCenter
 		private void ComboBox_SelectedIndexChanged(object sender, System.EventArgs e)
 		{
 			ComboBox cb = (ComboBox)sender;
-			// Casting Polar to Circular assumes the group's polar setting is of that type.
 			int start = int.Parse(cb.Text);
-			((Circular)c1chart1.ChartGroups.Group0.Polar).Start = start;
+			c1chart1.ChartGroups.Group0.Polar.Start = start;
 		}
 	}
 }

@@ -27,7 +27,7 @@ namespace SampleCenter
 				y[i] = 2 * (rand.NextDouble() - 0.5);
 			}
 
-			C1.Win.C1Chart.ChartDataSeries s0 = (C1.Win.C1Chart.ChartDataSeries)c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
+			C1.Win.C1Chart.ChartDataSeries s0 = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
 			s0.Label = "Series 1";
 			// Pattern None draws no connecting lines, so only the box symbols show.
 			s0.LineStyle.Pattern = LinePatternEnum.None;
