@@ -218,8 +218,7 @@ namespace SampleCenter
 		private void ComboBox_SelectedIndexChanged(object sender, System.EventArgs e)
 		{
 			ComboBox cb = (ComboBox)sender;
-			Chart2DTypeEnum chartType = (Chart2DTypeEnum)Enum.Parse(typeof(Chart2DTypeEnum), cb.Text);
-			c1chart1.ChartGroups.Group0.ChartType = chartType;
+			c1chart1.ChartGroups.Group0.ChartType = (Chart2DTypeEnum)Enum.Parse(typeof(Chart2DTypeEnum), cb.Text);
 		}
 		private void NumericUpDown_ValueChanged(object sender, System.EventArgs e)
 		{

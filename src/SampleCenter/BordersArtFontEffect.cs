@@ -357,8 +357,7 @@ namespace SampleCenter
 			if (_style != null && _style.Font.Name != cb.Text)
 			{
 				Font font0 = _style.Font;
-				Font	font = new Font(cb.Text, font0.Size, font0.Style);
-				_style.Font = font;
+				_style.Font = new Font(cb.Text, font0.Size, font0.Style);
 
 			}
 		}
@@ -371,8 +370,7 @@ namespace SampleCenter
 				Font font0 = _style.Font;
 				// SelectedItem holds a boxed int. The explicit cast unboxes it, and passing it to
 				// Font widens it to float.
-				Font font = new Font(font0.Name, (int)cb.SelectedItem, font0.Style);
-				_style.Font = font;
+				_style.Font = new Font(font0.Name, (int)cb.SelectedItem, font0.Style);
 			}
 		}
 
@@ -393,8 +391,7 @@ namespace SampleCenter
 
 				if (styles != current.Style)
 				{
-					Font f = new Font(current.Name, current.Size, styles);
-					_style.Font = f;
+					_style.Font = new Font(current.Name, current.Size, styles);
 				}
 			}
 		}
@@ -508,9 +505,8 @@ namespace SampleCenter
 			c1Chart1.ChartArea.AxisY.Min = 5;
 			c1Chart1.ChartArea.AxisY.Max = 30;
 		       	                      
-			Image img = new Bitmap(System.Reflection.Assembly.GetExecutingAssembly().
+			c1Chart1.BackgroundImage = new Bitmap(System.Reflection.Assembly.GetExecutingAssembly().
 				GetManifestResourceStream("images.texture1.jpg"));
-			c1Chart1.BackgroundImage = img;
 			c1Chart1.Style.ImageAlignment = AlignImageEnum.StretchBestFit;
 
 			// different background colors for more obvious alphablending
@@ -595,8 +591,7 @@ namespace SampleCenter
 		private void CheckBox_Clicked(object sender, EventArgs e)
 		{
 			CheckBox cb = (CheckBox)sender;
-			ChartDataSeriesCollection dataSeriesCollection = null;
-			dataSeriesCollection =  c1chart1.ChartGroups.Group0.ChartData.SeriesList;
+			ChartDataSeriesCollection dataSeriesCollection = c1chart1.ChartGroups.Group0.ChartData.SeriesList;
 
 			if (cb.Text == "Alpha Blend")
 			{

@@ -87,8 +87,7 @@ namespace SampleCenter
 			if (yVal > 0)
 			{
 				// yVal over 0 and a positive yMax keep the alpha between 0 and 255.
-				Color pntColor = Color.FromArgb((int)(255 * (1.0 - ((yMax - yVal) / yMax))), Palette.Dark1);
-				pntStyle.SymbolStyle.Color = pntColor;
+				pntStyle.SymbolStyle.Color = Color.FromArgb((int)(255 * (1.0 - ((yMax - yVal) / yMax))), Palette.Dark1);
 			}
 			else
 			{
@@ -96,8 +95,7 @@ namespace SampleCenter
 				// points near zero fade out.
 				yVal = Math.Abs(yVal);
 				yMin = Math.Abs(yMin);
-				Color pntColor = Color.FromArgb((int)(255 * (1.0 - ((yMin - yVal) / yMin))), Palette.Dark2);
-				pntStyle.SymbolStyle.Color = pntColor;
+				pntStyle.SymbolStyle.Color = Color.FromArgb((int)(255 * (1.0 - ((yMin - yVal) / yMin))), Palette.Dark2);
 			}
 
 			// set selected to true

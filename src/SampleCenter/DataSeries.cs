@@ -209,10 +209,9 @@ namespace SampleCenter
 		private void ComboBoxExtents_SelectedIndexChanged(object sender, EventArgs e)
 		{
 			ComboBox cb = (ComboBox)sender;
-			string text = cb.Text;
 			// "Near=4, Far=10, Upper=0.5, Lower=-0.5" splits into eight parts with values "4",
 			// "10", "0.5", "-0.5" at indexes 1, 3, 5 and 7.
-			string[] split = text.Split(new char[] {'=', ','});
+			string[] split = cb.Text.Split(new char[] {'=', ','});
 			if (split != null && split.Length == 8)
 			{
 				// The texts are written with a period, so they are read in the invariant culture.

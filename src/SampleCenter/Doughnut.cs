@@ -224,8 +224,7 @@ namespace SampleCenter
 			{
 				// turn transparency on or off
 				byte alpha = (byte)(checkBox.Checked ? 64 : 255);
-				var sdc = c1chart1.ChartGroups.Group0.ChartData.SeriesList;
-				foreach (ChartDataSeries series in sdc)
+				foreach (ChartDataSeries series in c1chart1.ChartGroups.Group0.ChartData.SeriesList)
 					series.FillStyle.Alpha = alpha;
 			}
 			else if (checkBox.Text == "Anti-Alias")

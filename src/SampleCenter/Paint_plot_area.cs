@@ -102,10 +102,9 @@ namespace SampleCenter
 			Rectangle rect = new Rectangle(0, 0, bm.Width, bm.Height);
 
 			// size of the image to fit in the plot area
-			Size s1 = pa.Size;
 			// Caps the image at three quarters of the plot width and scales the height by the same
 			// ratio, e.g. a 400 px image in a 400 px plot becomes 300 px wide and 0.75 as tall.
-			int iMaxW = s1.Width * 3 / 4;
+			int iMaxW = pa.Size.Width * 3 / 4;
 			if (rect.Width > iMaxW)
 			{
 				float ratio = (float)iMaxW / rect.Width;
@@ -115,9 +114,8 @@ namespace SampleCenter
 
 			// position the image at right bottom corner of plotArea
 			Point point = new Point();
-			Point location = pa.Location;
 			// Aligns the image's right and bottom edges with those of the plot area.
-			point.X = location.X + (pa.Size.Width) - (rect.Width);
+			point.X = pa.Location.X + pa.Size.Width - rect.Width;
 			point.Y = pa.Location.Y + pa.Size.Height - rect.Height;
 			rect.Location = point;
 

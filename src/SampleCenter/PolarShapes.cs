@@ -119,8 +119,7 @@ namespace SampleCenter
 		private void ComboBox_SelectedIndexChanged(object sender, System.EventArgs e)
 		{
 			ComboBox cb = (ComboBox)sender;
-			int start = int.Parse(cb.Text);
-			c1chart1.ChartGroups.Group0.Polar.Start = start;
+			c1chart1.ChartGroups.Group0.Polar.Start = int.Parse(cb.Text);
 		}
 	}
 }

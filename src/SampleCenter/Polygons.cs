@@ -231,17 +231,15 @@ namespace SampleCenter
 		private void ComboBoxChartType_SelectedIndexChanged(object sender, System.EventArgs e)
 		{
 			ComboBox cb = (ComboBox)sender;
-			Chart2DTypeEnum chartType = (Chart2DTypeEnum)Enum.Parse(typeof(Chart2DTypeEnum), cb.Text);
-			c1chart1.ChartGroups.Group0.ChartType = chartType;
+			c1chart1.ChartGroups.Group0.ChartType = (Chart2DTypeEnum)Enum.Parse(typeof(Chart2DTypeEnum), cb.Text);
 		}
 		private void ComboBoxExtents_SelectedIndexChanged(object sender, System.EventArgs e)
 		{
 			ComboBox cb = (ComboBox)sender;
-			string text = cb.Text;
 			char[] delimitors = new char[]{'=',','};
 			// For "Near=2, Far=4, Upper=18, Lower=14" the split gives ["Near","2"," Far","4","
 			// Upper","18"," Lower","14"].
-			string[] parts = text.Split(delimitors);
+			string[] parts = cb.Text.Split(delimitors);
 			if (parts != null && parts.Length == 8)
 			{
 				double Near = double.Parse(parts[1]);
