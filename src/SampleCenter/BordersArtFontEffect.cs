@@ -465,7 +465,7 @@ namespace SampleCenter
 					group2.Minimum = -45;
 					group2.Maximum = 45;
 					group2.Increment = 5;
-					group2.Value = 45;
+					group2.Value = initialElevation;
 					group2.ValueChanged += new System.EventHandler(this.UpDown_ValueChanged);
 
 					Label label2 = new Label();
@@ -480,7 +480,7 @@ namespace SampleCenter
 					group3.Minimum = -45;
 					group3.Maximum = 45;
 					group3.Increment = 5;
-					group3.Value = 45;
+					group3.Value = initialRotation;
 					group3.ValueChanged += new System.EventHandler(this.UpDown_ValueChanged);
 
 					_controls = new Control[] { group1, cb1, cb2, label1, group2, label2, group3 };
