@@ -112,10 +112,10 @@ namespace SampleCenter
 				tb1.Text = string.Format("x = {0:0.00}, y = {1:0.00}", x, y);
 
 				// find the closest series and point index
-				int seriesIndex = -1, pointIndex = -1, groupIndex = -1;
+				int seriesIndex = -1, pointIndex = -1, distance = -1;
 				// Fills the indexes of the nearest point using both X and Y distance; the
 				// highlight style then moves to that point.
-				chart.ChartGroups[0].CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.XandYCoord, ref seriesIndex, ref pointIndex, ref groupIndex);
+				chart.ChartGroups[0].CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.XandYCoord, ref seriesIndex, ref pointIndex, ref distance);
 				currentPoint.SeriesIndex = seriesIndex;
 				currentPoint.PointIndex = pointIndex;
 			}

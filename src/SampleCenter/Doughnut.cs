@@ -268,16 +268,16 @@ namespace SampleCenter
 				if (chart.ChartRegionFromCoord(e.X, e.Y) == ChartRegionEnum.PlotArea)
 				{
 					// get the hit results
-					int groupIndex = -1;
 					int seriesIndex = -1;
 					int pointIndex = -1;
-					chart.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, ref groupIndex, ref seriesIndex, ref pointIndex);
+					int distance = -1;
+					chart.ChartGroups.Group0.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.YCoord, ref seriesIndex, ref pointIndex, ref distance);
 
 					// if we received any data
-					if (pointIndex == 0 && groupIndex >= 0)
+					if (distance == 0 && seriesIndex >= 0)
 					{
 						// we want to add an offset to it
-						ChartDataSeries series = chart.ChartGroups.Group0.ChartData.SeriesList[groupIndex];
+						ChartDataSeries series = chart.ChartGroups.Group0.ChartData.SeriesList[seriesIndex];
 
 						// if the offset was already applied, we want to clear it
 						if (series.Offset > 0)
