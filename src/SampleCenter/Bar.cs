@@ -60,22 +60,22 @@ namespace SampleCenter
 			base.Load(c1chart1);
 			c1chart1.Reset();
 
-			string[] arr1 = new string[] { "Item1", "Item2", "Item3" };
-			int[] arr2 = new int[] { 800, 1500, 2000 };
-			int[] arr3 = new int[] { 1000, 1200, 1400 }; ;
+			string[] x1 = new string[] { "Item1", "Item2", "Item3" };
+			int[] y1 = new int[] { 800, 1500, 2000 };
+			int[] y2 = new int[] { 1000, 1200, 1400 }; ;
 			// The first series has text X values, while the second uses AutoEnumerate, so its X
 			// values are generated rather than copied.
 			C1.Win.C1Chart.ChartDataSeries series1 = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
 			series1.Label = "2002";
 			series1.FillStyle.Color1 = Palette.Light1;
-			series1.X.CopyDataIn(arr1);
-			series1.Y.CopyDataIn(arr2);
+			series1.X.CopyDataIn(x1);
+			series1.Y.CopyDataIn(y1);
 
 			C1.Win.C1Chart.ChartDataSeries series2 = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
 			series2.Label = "2003";
 			series2.FillStyle.Color1 = Palette.Light2;
 			series2.AutoEnumerate = true;
-			series2.Y.CopyDataIn(arr3);
+			series2.Y.CopyDataIn(y2);
 
 			c1chart1.ChartGroups[0].ChartType = Chart2DTypeEnum.Bar;
 			// Fixing the minimum at zero keeps bars measured from the baseline whatever the data

@@ -12,11 +12,11 @@ namespace SampleCenter
 	public class Borders : ChartSample
 	{
 		private Control[] _controls;
-		private ComboBox cb1;
-		private ComboBox cb2;
-		private NumericUpDown ud1;
-		private NumericUpDown ud2;
-		private Button btn1;
+		private ComboBox cbElement;
+		private ComboBox cbBorderStyle;
+		private NumericUpDown udThickness;
+		private NumericUpDown udRounding;
+		private Button btnColor;
 		private Border _border;
 
 		protected override Control[] Controls
@@ -25,68 +25,68 @@ namespace SampleCenter
 			{
 				if (_controls == null)
 				{
-					cb1 = new ComboBox();
-					cb1.BackColor = SystemColors.Control;
-					cb1.DropDownStyle = ComboBoxStyle.DropDownList;
-					cb1.Items.AddRange(new object[] {
+					cbElement = new ComboBox();
+					cbElement.BackColor = SystemColors.Control;
+					cbElement.DropDownStyle = ComboBoxStyle.DropDownList;
+					cbElement.Items.AddRange(new object[] {
 														"ChartArea",
 														"Header",
 														"Footer",
 														"Legend"});
-					cb1.Location = new Point(10, 0);
-					cb1.Text = "ChartArea";
-					cb1.Width = 75;
-					cb1.SelectedIndexChanged += new System.EventHandler(this.ComboBoxChartElement_SelectedIndexChanged);
+					cbElement.Location = new Point(10, 0);
+					cbElement.Text = "ChartArea";
+					cbElement.Width = 75;
+					cbElement.SelectedIndexChanged += new System.EventHandler(this.ComboBoxChartElement_SelectedIndexChanged);
 
-					cb2 = new ComboBox();
-					cb2.BackColor = SystemColors.Control;
-					cb2.DropDownStyle = ComboBoxStyle.DropDownList;
-					FillComboBox(cb2, typeof(BorderStyleEnum));
+					cbBorderStyle = new ComboBox();
+					cbBorderStyle.BackColor = SystemColors.Control;
+					cbBorderStyle.DropDownStyle = ComboBoxStyle.DropDownList;
+					FillComboBox(cbBorderStyle, typeof(BorderStyleEnum));
 					// None is removed so the user cannot pick a style that hides the border they
 					// are editing.
-					cb2.Items.Remove(BorderStyleEnum.None);
-					cb2.Width = 85;
-					cb2.Location = new Point(cb1.Right + 5, 0);
-					cb2.SelectedIndexChanged += new System.EventHandler(this.ComboBoxBorder_SelectedIndexChanged);
+					cbBorderStyle.Items.Remove(BorderStyleEnum.None);
+					cbBorderStyle.Width = 85;
+					cbBorderStyle.Location = new Point(cbElement.Right + 5, 0);
+					cbBorderStyle.SelectedIndexChanged += new System.EventHandler(this.ComboBoxBorder_SelectedIndexChanged);
 
-					btn1 = new Button();
-					btn1.Location = new Point(cb2.Right + 5, 0);
-					btn1.FlatStyle = FlatStyle.Flat;
-					btn1.Width = 45;
-					btn1.Height = 21;
-					btn1.Text = "Color";
-					btn1.Click += new System.EventHandler(this.ButtonColor_Click);
-					btn1.BackColorChanged += new System.EventHandler(this.ButtonColor_BackColorChanged);
+					btnColor = new Button();
+					btnColor.Location = new Point(cbBorderStyle.Right + 5, 0);
+					btnColor.FlatStyle = FlatStyle.Flat;
+					btnColor.Width = 45;
+					btnColor.Height = 21;
+					btnColor.Text = "Color";
+					btnColor.Click += new System.EventHandler(this.ButtonColor_Click);
+					btnColor.BackColorChanged += new System.EventHandler(this.ButtonColor_BackColorChanged);
 					
-					Label lbl1 = new Label();
-					lbl1.Location = new Point(btn1.Right + 5, 0);
-					lbl1.TextAlign = ContentAlignment.MiddleRight;
-					lbl1.Text = "Thickness";
-					lbl1.Width = 55;
+					Label lblThickness = new Label();
+					lblThickness.Location = new Point(btnColor.Right + 5, 0);
+					lblThickness.TextAlign = ContentAlignment.MiddleRight;
+					lblThickness.Text = "Thickness";
+					lblThickness.Width = 55;
 
-					ud1 = new NumericUpDown();
-					ud1.Location = new Point(lbl1.Right + 2, 2);
-					ud1.Width = 35;
-					ud1.BackColor = SystemColors.Control;
-					ud1.Minimum = 1;
-					ud1.Maximum = 10;
-					ud1.ValueChanged += new System.EventHandler(this.Thickness_ValueChanged);
+					udThickness = new NumericUpDown();
+					udThickness.Location = new Point(lblThickness.Right + 2, 2);
+					udThickness.Width = 35;
+					udThickness.BackColor = SystemColors.Control;
+					udThickness.Minimum = 1;
+					udThickness.Maximum = 10;
+					udThickness.ValueChanged += new System.EventHandler(this.Thickness_ValueChanged);
 
-					Label lbl2 = new Label();
-					lbl2.Location = new Point(ud1.Right + 5, 0);
-					lbl2.TextAlign = ContentAlignment.MiddleRight;
-					lbl2.Text = "Rounding";
-					lbl2.Width = 55;
+					Label lblRounding = new Label();
+					lblRounding.Location = new Point(udThickness.Right + 5, 0);
+					lblRounding.TextAlign = ContentAlignment.MiddleRight;
+					lblRounding.Text = "Rounding";
+					lblRounding.Width = 55;
 
-					ud2 = new NumericUpDown();
-					ud2.Location = new Point(lbl2.Right + 2, 2);
-					ud2.Width = 35;
-					ud2.BackColor = SystemColors.Control;
-					ud2.Minimum = 0;
-					ud2.Maximum = 20;
-					ud2.ValueChanged += new System.EventHandler(this.Rounding_ValueChanged);
+					udRounding = new NumericUpDown();
+					udRounding.Location = new Point(lblRounding.Right + 2, 2);
+					udRounding.Width = 35;
+					udRounding.BackColor = SystemColors.Control;
+					udRounding.Minimum = 0;
+					udRounding.Maximum = 20;
+					udRounding.ValueChanged += new System.EventHandler(this.Rounding_ValueChanged);
 
-					_controls = new Control[] { cb1, cb2, btn1, lbl1, ud1, lbl2, ud2};
+					_controls = new Control[] { cbElement, cbBorderStyle, btnColor, lblThickness, udThickness, lblRounding, udRounding};
 				}
 
 				return _controls;
@@ -121,7 +121,7 @@ namespace SampleCenter
 		{
 			ComboBox cb = (ComboBox)sender;
 			// The handler switches on the displayed text, not the index, so these labels must stay
-			// the same as the items added to cb1.
+			// the same as the items added to cbElement.
 			switch (cb.Text)
 			{
 				case "ChartArea":
@@ -147,17 +147,17 @@ namespace SampleCenter
 				{
 					_border.Color = Palette.Fore;
 				}
-				btn1.BackColor = _border.Color;
+				btnColor.BackColor = _border.Color;
 				// Setting the spinner values here raises their ValueChanged handlers, which write
 				// the same values back into _border. A thickness outside 1 to 10 or a rounding
 				// outside 0 to 20 makes NumericUpDown throw, so the ranges set in Controls must
 				// cover what the chart can hold.
-				ud1.Value = _border.Thickness;
-				ud2.Value = _border.Rounding.All;
+				udThickness.Value = _border.Thickness;
+				udRounding.Value = _border.Rounding.All;
 				// None was taken out of this list, so a border whose style is None leaves nothing
 				// selected, and the style handler then skips its write because SelectedItem is
 				// null.
-				cb2.SelectedItem = _border.BorderStyle;
+				cbBorderStyle.SelectedItem = _border.BorderStyle;
 			}
 		}
 
@@ -169,7 +169,7 @@ namespace SampleCenter
 				_border.BorderStyle = (BorderStyleEnum)cb.SelectedItem;
 				// Changing the style also writes the button colour back, keeping the colour chosen
 				// for this element even if the chart resets it along with the style.
-				_border.Color = btn1.BackColor;
+				_border.Color = btnColor.BackColor;
 			}
 		}
 
@@ -221,11 +221,11 @@ namespace SampleCenter
 	public class Fonts : ChartSample
 	{
 		private Control[] _controls;
-		private ComboBox cb1;
-		private ComboBox cb2;
-		private ComboBox cb3;
-		private CheckBox cb4;
-		private CheckBox cb5;
+		private ComboBox cbElement;
+		private ComboBox cbFont;
+		private ComboBox cbSize;
+		private CheckBox checkBoxBold;
+		private CheckBox checkBoxItalic;
 		private Style _style;
 
 		protected override Control[] Controls
@@ -234,54 +234,54 @@ namespace SampleCenter
 			{
 				if (_controls == null)
 				{
-					cb1 = new ComboBox();
-					cb1.BackColor = SystemColors.Control;
-					cb1.DropDownStyle = ComboBoxStyle.DropDownList;
-					cb1.Items.AddRange(new object[] {
+					cbElement = new ComboBox();
+					cbElement.BackColor = SystemColors.Control;
+					cbElement.DropDownStyle = ComboBoxStyle.DropDownList;
+					cbElement.Items.AddRange(new object[] {
 														"Header",
 														"Footer",
 														"Legend"});
-					cb1.Location = new Point(10, 0);
-					cb1.Text = "Header";
-					cb1.Width = 60;
-					cb1.SelectedIndexChanged += new System.EventHandler(this.ComboBoxChartElement_SelectedIndexChanged);
+					cbElement.Location = new Point(10, 0);
+					cbElement.Text = "Header";
+					cbElement.Width = 60;
+					cbElement.SelectedIndexChanged += new System.EventHandler(this.ComboBoxChartElement_SelectedIndexChanged);
 
-					cb2 = new ComboBox();
-					cb2.BackColor = SystemColors.Control;
-					cb2.DropDownStyle = ComboBoxStyle.DropDownList;
+					cbFont = new ComboBox();
+					cbFont.BackColor = SystemColors.Control;
+					cbFont.DropDownStyle = ComboBoxStyle.DropDownList;
 					System.Drawing.FontFamily[] fontFamilies = System.Drawing.FontFamily.Families;
 					string[] fonts = new string[fontFamilies.Length];
 					for (int i = 0; i < fonts.Length; i++)
 					{
 						fonts[i] = fontFamilies[i].Name;
 					}
-					cb2.Items.AddRange(fonts);
-					cb2.Location = new Point(cb1.Right + 10, 0);
-					cb2.SelectedIndexChanged += new System.EventHandler(this.ComboBoxFont_SelectedIndexChanged);
+					cbFont.Items.AddRange(fonts);
+					cbFont.Location = new Point(cbElement.Right + 10, 0);
+					cbFont.SelectedIndexChanged += new System.EventHandler(this.ComboBoxFont_SelectedIndexChanged);
 
-					cb3 = new ComboBox();
-					cb3.BackColor = SystemColors.Control;
-					cb3.DropDownStyle = ComboBoxStyle.DropDownList;
-					cb3.Items.AddRange(new object[] {
+					cbSize = new ComboBox();
+					cbSize.BackColor = SystemColors.Control;
+					cbSize.DropDownStyle = ComboBoxStyle.DropDownList;
+					cbSize.Items.AddRange(new object[] {
 														8, 10, 12, 16, 20, 24, 32});
-					cb3.Location = new Point(cb2.Right + 10, 0);
-					cb3.Width = 40;
-					cb3.SelectedIndexChanged += new System.EventHandler(this.ComboBoxSize_SelectedIndexChanged);
+					cbSize.Location = new Point(cbFont.Right + 10, 0);
+					cbSize.Width = 40;
+					cbSize.SelectedIndexChanged += new System.EventHandler(this.ComboBoxSize_SelectedIndexChanged);
 
-					cb4 = new CheckBox();
-					cb4.Location = new Point(cb3.Right + 10, 0);
-					cb4.FlatStyle = FlatStyle.Flat;
-					cb4.Width = 45;
-					cb4.Text = "Bold";
-					cb4.CheckedChanged += new System.EventHandler(this.CheckBoxBold_CheckChanged);
+					checkBoxBold = new CheckBox();
+					checkBoxBold.Location = new Point(cbSize.Right + 10, 0);
+					checkBoxBold.FlatStyle = FlatStyle.Flat;
+					checkBoxBold.Width = 45;
+					checkBoxBold.Text = "Bold";
+					checkBoxBold.CheckedChanged += new System.EventHandler(this.CheckBoxBold_CheckChanged);
 
-					cb5 = new CheckBox();
-					cb5.Location = new Point(cb4.Right + 10, 0);
-					cb5.FlatStyle = FlatStyle.Flat;
-					cb5.Text = "Italic";
-					cb5.CheckedChanged += new System.EventHandler(this.CheckBoxItalic_CheckChanged);
+					checkBoxItalic = new CheckBox();
+					checkBoxItalic.Location = new Point(checkBoxBold.Right + 10, 0);
+					checkBoxItalic.FlatStyle = FlatStyle.Flat;
+					checkBoxItalic.Text = "Italic";
+					checkBoxItalic.CheckedChanged += new System.EventHandler(this.CheckBoxItalic_CheckChanged);
 
-					_controls = new Control[] { cb1, cb2, cb3, cb4, cb5 };
+					_controls = new Control[] { cbElement, cbFont, cbSize, checkBoxBold, checkBoxItalic };
 				}
 
 				return _controls;
@@ -327,25 +327,25 @@ namespace SampleCenter
 				// The name is written only when it differs, because assigning Text raises
 				// SelectedIndexChanged, and the font handler would then rebuild the font it
 				// already holds.
-				if (cb2.Text != _style.Font.Name)
+				if (cbFont.Text != _style.Font.Name)
 				{
-					cb2.Text = _style.Font.Name;
+					cbFont.Text = _style.Font.Name;
 				}
 
 				// Only whole sizes 8 to 32 are listed. A font with a fractional or unlisted size
 				// leaves nothing selected after the assignment, and the size handler then changes
 				// nothing.
-				if (cb3.SelectedItem == null || ((int)cb3.SelectedItem != _style.Font.Size))
+				if (cbSize.SelectedItem == null || ((int)cbSize.SelectedItem != _style.Font.Size))
 				{
 					// The size is cut to an int because the items are boxed ints. Setting a boxed
 					// float would match none of them.
-					cb3.SelectedItem = (int)_style.Font.Size;
+					cbSize.SelectedItem = (int)_style.Font.Size;
 				}
 
 				// Setting Checked raises CheckedChanged, but SetFontStyle makes no new font when
 				// the style bits come out unchanged.
-				cb4.Checked = (_style.Font.Style & FontStyle.Bold) > 0;
-				cb5.Checked = (_style.Font.Style & FontStyle.Italic) > 0;
+				checkBoxBold.Checked = (_style.Font.Style & FontStyle.Bold) > 0;
+				checkBoxItalic.Checked = (_style.Font.Style & FontStyle.Italic) > 0;
 			}
 		}
 
@@ -427,63 +427,63 @@ namespace SampleCenter
 			{
 				if (_controls == null)
 				{
-					ComboBox group1 = new ComboBox();
-					group1.Location = new Point(10,0);              
-					group1.Width=70;
-					group1.Name = "cboxChartType";    
-					group1.Items.AddRange(new object[] {Chart2DTypeEnum.XYPlot,
+					ComboBox cboxChartType = new ComboBox();
+					cboxChartType.Location = new Point(10,0);              
+					cboxChartType.Width=70;
+					cboxChartType.Name = "cboxChartType";    
+					cboxChartType.Items.AddRange(new object[] {Chart2DTypeEnum.XYPlot,
 														   Chart2DTypeEnum.Pie,
 														   Chart2DTypeEnum.Bar,
 														   Chart2DTypeEnum.Area,
 														   Chart2DTypeEnum.Radar,
 														   Chart2DTypeEnum.Step});
-					group1.Text = "XYPlot";
-					group1.SelectedIndexChanged += new System.EventHandler(this.ComboBox_SelectedIndexChanged);
+					cboxChartType.Text = "XYPlot";
+					cboxChartType.SelectedIndexChanged += new System.EventHandler(this.ComboBox_SelectedIndexChanged);
 
-					CheckBox cb1 = new CheckBox();
-					cb1.Location = new Point(group1.Right + 10, 0);
-					cb1.Width = 90;
-					cb1.Text = "Alpha Blend";
-					cb1.Click += new System.EventHandler(this.CheckBox_Clicked);
+					CheckBox checkBoxBlend = new CheckBox();
+					checkBoxBlend.Location = new Point(cboxChartType.Right + 10, 0);
+					checkBoxBlend.Width = 90;
+					checkBoxBlend.Text = "Alpha Blend";
+					checkBoxBlend.Click += new System.EventHandler(this.CheckBox_Clicked);
 
-					CheckBox cb2 = new CheckBox();
-					cb2.Location = new Point(cb1.Right + 10, 0);
-					cb2.Width = 100;
-					cb2.Text = "FillStyle Alpha";
-					cb2.Enabled = false;
-					cb2.Click += new System.EventHandler(this.CheckBox_Clicked);
+					CheckBox checkBoxFillAlpha = new CheckBox();
+					checkBoxFillAlpha.Location = new Point(checkBoxBlend.Right + 10, 0);
+					checkBoxFillAlpha.Width = 100;
+					checkBoxFillAlpha.Text = "FillStyle Alpha";
+					checkBoxFillAlpha.Enabled = false;
+					checkBoxFillAlpha.Click += new System.EventHandler(this.CheckBox_Clicked);
 
-					Label label1 = new Label();
-					label1.Location = new Point(cb2.Right + 10, 0);
-					label1.Width = 55;
-					label1.TextAlign = ContentAlignment.MiddleCenter;
-					label1.Text = "Elevation"; 
-					NumericUpDown group2 = new NumericUpDown();
-					group2.Location = new Point(label1.Right, 0);
-					group2.Width=40;
-					group2.Name = "nudElevation";
-					group2.Minimum = -45;
-					group2.Maximum = 45;
-					group2.Increment = 5;
-					group2.Value = initialElevation;
-					group2.ValueChanged += new System.EventHandler(this.UpDown_ValueChanged);
+					Label labelElevation = new Label();
+					labelElevation.Location = new Point(checkBoxFillAlpha.Right + 10, 0);
+					labelElevation.Width = 55;
+					labelElevation.TextAlign = ContentAlignment.MiddleCenter;
+					labelElevation.Text = "Elevation"; 
+					NumericUpDown nudElevation = new NumericUpDown();
+					nudElevation.Location = new Point(labelElevation.Right, 0);
+					nudElevation.Width=40;
+					nudElevation.Name = "nudElevation";
+					nudElevation.Minimum = -45;
+					nudElevation.Maximum = 45;
+					nudElevation.Increment = 5;
+					nudElevation.Value = initialElevation;
+					nudElevation.ValueChanged += new System.EventHandler(this.UpDown_ValueChanged);
 
-					Label label2 = new Label();
-					label2.Location = new Point(group2.Right + 10, 0);
-					label2.Width = 50;
-					label2.TextAlign = ContentAlignment.MiddleCenter;
-					label2.Text = "Rotation"; 
-					NumericUpDown group3 = new NumericUpDown();
-					group3.Location = new Point(label2.Right, 0);
-					group3.Width=40;
-					group3.Name = "nudRotation";
-					group3.Minimum = -45;
-					group3.Maximum = 45;
-					group3.Increment = 5;
-					group3.Value = initialRotation;
-					group3.ValueChanged += new System.EventHandler(this.UpDown_ValueChanged);
+					Label labelRotation = new Label();
+					labelRotation.Location = new Point(nudElevation.Right + 10, 0);
+					labelRotation.Width = 50;
+					labelRotation.TextAlign = ContentAlignment.MiddleCenter;
+					labelRotation.Text = "Rotation"; 
+					NumericUpDown nudRotation = new NumericUpDown();
+					nudRotation.Location = new Point(labelRotation.Right, 0);
+					nudRotation.Width=40;
+					nudRotation.Name = "nudRotation";
+					nudRotation.Minimum = -45;
+					nudRotation.Maximum = 45;
+					nudRotation.Increment = 5;
+					nudRotation.Value = initialRotation;
+					nudRotation.ValueChanged += new System.EventHandler(this.UpDown_ValueChanged);
 
-					_controls = new Control[] { group1, cb1, cb2, label1, group2, label2, group3 };
+					_controls = new Control[] { cboxChartType, checkBoxBlend, checkBoxFillAlpha, labelElevation, nudElevation, labelRotation, nudRotation };
 				}
 
 				return _controls;

@@ -17,9 +17,9 @@ namespace SampleCenter
     public class DataCoordinates : ChartSample
 	{
         private Control[] _controls;
-        private TextBox tb1;
+        private TextBox tbCoordinates;
         /// <summary>
-        /// Created once and cached; tb1 is set here and read by the mouse handler, so this must run
+        /// Created once and cached; tbCoordinates is set here and read by the mouse handler, so this must run
         /// before mouse moves reach it.
         /// </summary>
         protected override Control[] Controls
@@ -28,12 +28,12 @@ namespace SampleCenter
             {
                 if (_controls == null)
                 {
-                    tb1 = new TextBox();
-                    tb1.Location = new Point(10, 0);
-                    tb1.Width = 100;
-                    tb1.ReadOnly = true;
-                    tb1.TextAlign = HorizontalAlignment.Center;
-                    _controls = new Control[] { tb1 };
+                    tbCoordinates = new TextBox();
+                    tbCoordinates.Location = new Point(10, 0);
+                    tbCoordinates.Width = 100;
+                    tbCoordinates.ReadOnly = true;
+                    tbCoordinates.TextAlign = HorizontalAlignment.Center;
+                    _controls = new Control[] { tbCoordinates };
                 }
                 return _controls;
             }
@@ -109,7 +109,7 @@ namespace SampleCenter
 
 				// convert screen coordinates into data coordinates
 				chart.ChartGroups[0].CoordToDataCoord(e.X, e.Y, ref x, ref y);
-				tb1.Text = string.Format("x = {0:0.00}, y = {1:0.00}", x, y);
+				tbCoordinates.Text = string.Format("x = {0:0.00}, y = {1:0.00}", x, y);
 
 				// find the closest series and point index
 				int seriesIndex = -1, pointIndex = -1, distance = -1;
@@ -122,7 +122,7 @@ namespace SampleCenter
 			else
 			{
 				chart.Cursor = Cursors.Default;
-				tb1.Text = "";
+				tbCoordinates.Text = "";
 				// Resets to -1 so nothing stays highlighted once the mouse leaves the plot area.
 				currentPoint.SeriesIndex = -1;
 				currentPoint.PointIndex = -1;

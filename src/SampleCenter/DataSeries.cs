@@ -23,40 +23,40 @@ namespace SampleCenter
 				// handlers attached only once.
 				if (_controls == null)
 				{
-					CheckBox checkBox1 = new CheckBox();
-					checkBox1.Location = new Point(10, 0);
-					checkBox1.Width = 112;
-					checkBox1.FlatStyle = FlatStyle.Flat;
-					checkBox1.Text = "DataSeries 0 AlarmZone Visible";
-					checkBox1.Checked = true;
+					CheckBox checkBoxZone0 = new CheckBox();
+					checkBoxZone0.Location = new Point(10, 0);
+					checkBoxZone0.Width = 112;
+					checkBoxZone0.FlatStyle = FlatStyle.Flat;
+					checkBoxZone0.Text = "DataSeries 0 AlarmZone Visible";
+					checkBoxZone0.Checked = true;
 					// Height is measured with the width fixed at 112, so the long caption wraps
 					// onto as many lines as it needs; the second box copies this height.
-					using (Graphics gr = checkBox1.CreateGraphics())
+					using (Graphics gr = checkBoxZone0.CreateGraphics())
 					{
-						SizeF size = gr.MeasureString(checkBox1.Text, checkBox1.Font, checkBox1.Width);
+						SizeF size = gr.MeasureString(checkBoxZone0.Text, checkBoxZone0.Font, checkBoxZone0.Width);
 						gr.Dispose();
-						checkBox1.Height = (int)size.Height;						
+						checkBoxZone0.Height = (int)size.Height;						
 					}
-					checkBox1.CheckedChanged += new EventHandler(CheckBox_CheckChanged);
+					checkBoxZone0.CheckedChanged += new EventHandler(CheckBox_CheckChanged);
 
-					CheckBox checkBox2 = new CheckBox();
-					checkBox2.Location = new Point(checkBox1.Right + 5, 0);
-					checkBox2.Width = 112;
-					checkBox2.Height = checkBox1.Height;
-					checkBox2.FlatStyle = FlatStyle.Flat;
-					checkBox2.Text = "DataSeries 1 AlarmZone Visible";
-					checkBox2.Checked = true;
-					checkBox2.CheckedChanged += new EventHandler(CheckBox_CheckChanged);
+					CheckBox checkBoxZone1 = new CheckBox();
+					checkBoxZone1.Location = new Point(checkBoxZone0.Right + 5, 0);
+					checkBoxZone1.Width = 112;
+					checkBoxZone1.Height = checkBoxZone0.Height;
+					checkBoxZone1.FlatStyle = FlatStyle.Flat;
+					checkBoxZone1.Text = "DataSeries 1 AlarmZone Visible";
+					checkBoxZone1.Checked = true;
+					checkBoxZone1.CheckedChanged += new EventHandler(CheckBox_CheckChanged);
 
-					CheckBox checkBox3 = new CheckBox();
-					checkBox3.Location = new Point(checkBox2.Right + 5, 0);
-					checkBox3.Width = 65;
-					checkBox3.FlatStyle = FlatStyle.Flat;
-					checkBox3.Text = "Inverted";
-					checkBox3.CheckedChanged += new EventHandler(CheckBox_CheckChanged);
+					CheckBox checkBoxInvert = new CheckBox();
+					checkBoxInvert.Location = new Point(checkBoxZone1.Right + 5, 0);
+					checkBoxInvert.Width = 65;
+					checkBoxInvert.FlatStyle = FlatStyle.Flat;
+					checkBoxInvert.Text = "Inverted";
+					checkBoxInvert.CheckedChanged += new EventHandler(CheckBox_CheckChanged);
 
 					Label label = new Label();
-					label.Location = new Point(checkBox3.Right + 10, 0);
+					label.Location = new Point(checkBoxInvert.Right + 10, 0);
 					label.Width = 45;
 					label.Text = "Extents";
 					label.TextAlign = ContentAlignment.MiddleRight;
@@ -80,7 +80,7 @@ namespace SampleCenter
 					comboBox.Text = comboBox.Items[0].ToString();
 					comboBox.SelectedIndexChanged += new EventHandler(ComboBoxExtents_SelectedIndexChanged);
 
-					_controls = new Control[] { checkBox1, checkBox2, checkBox3, label, comboBox };
+					_controls = new Control[] { checkBoxZone0, checkBoxZone1, checkBoxInvert, label, comboBox };
 				}
 				return _controls;
 			}

@@ -128,10 +128,10 @@ namespace SampleCenter
 			// at 20% opacity.
 			cm.Matrix33 = 0.2f;
 			cm.Matrix44 = 1.0f;
-			ImageAttributes imgattr2 = new ImageAttributes();
-			imgattr2.SetColorMatrix(cm);				
-			e.Graphics.DrawImage(bm, rect, 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, imgattr2);
-			imgattr2.Dispose();
+			ImageAttributes imgAttr = new ImageAttributes();
+			imgAttr.SetColorMatrix(cm);				
+			e.Graphics.DrawImage(bm, rect, 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, imgAttr);
+			imgAttr.Dispose();
 		}
 	}
 }

@@ -48,19 +48,19 @@ namespace SampleCenter
 			base.Load(c1chart1);
 			c1chart1.Reset();
 
-			int[] arr1 = new int[2] { 800, 1500 };
-			int[] arr2 = new int[2] { 1000, 1200 };
+			int[] y1 = new int[2] { 800, 1500 };
+			int[] y2 = new int[2] { 1000, 1200 };
 			C1.Win.C1Chart.ChartDataSeries series1 = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
 			series1.Label = "2002";
 			series1.FillStyle.Color1 = Palette.Light1;
 			series1.AutoEnumerate = true;
 			// With AutoEnumerate each series gets generated X values, so only Y is supplied.
-			series1.Y.CopyDataIn(arr1);
+			series1.Y.CopyDataIn(y1);
 			C1.Win.C1Chart.ChartDataSeries series2 = c1chart1.ChartGroups[0].ChartData.SeriesList.AddNewSeries();
 			series2.Label  = "2003";
 			series2.FillStyle.Color1 = Palette.Light2;
 			series2.AutoEnumerate = true;
-			series2.Y.CopyDataIn(arr2);
+			series2.Y.CopyDataIn(y2);
 
 			c1chart1.ChartGroups[0].ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Pie;
 			c1chart1.Legend.Visible = true;
