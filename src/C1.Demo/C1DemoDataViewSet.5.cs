@@ -19,11 +19,11 @@ namespace C1.Demo
 
             protected override void OnRowChanged(C1ViewRowChangeEventArgs e)
             {
-                if ((this.ab != null))
+                if ((this.__RowChangedEvent != null))
                 {
                     // This cast throws InvalidCastException unless e is the type built by
                     // CreateCrudeRowChangeEventArgs below, so the two must change together.
-                    ab(this, ((Product_DetailsRowChangeEventArgs)(e)));
+                    __RowChangedEvent(this, ((Product_DetailsRowChangeEventArgs)(e)));
                 }
                 // The typed call above runs before the base handler, so it sees the event before
                 // any base processing.
@@ -43,18 +43,18 @@ namespace C1.Demo
                 // This cast holds only while CreateCrudeColumnChangeEventArgs returns
                 // Product_DetailsColumnChangeEventArgs. The same type serves both ColumnChanging
                 // and ColumnChanged.
-                if ((this.ac != null))
+                if ((this.__ColumnChangingEvent != null))
                 {
-                    ac(this, ((Product_DetailsColumnChangeEventArgs)(e)));
+                    __ColumnChangingEvent(this, ((Product_DetailsColumnChangeEventArgs)(e)));
                 }
                 base.OnColumnChanging(e);
             }
 
             protected override void OnColumnChanged(C1ViewColumnChangeEventArgs e)
             {
-                if ((this.ad != null))
+                if ((this.__ColumnChangedEvent != null))
                 {
-                    ad(this, ((Product_DetailsColumnChangeEventArgs)(e)));
+                    __ColumnChangedEvent(this, ((Product_DetailsColumnChangeEventArgs)(e)));
                 }
                 base.OnColumnChanged(e);
             }
@@ -68,9 +68,9 @@ namespace C1.Demo
             {
                 // This cast depends on CreateCrudeRowAddNewEventArgs below returning the matching
                 // typed class.
-                if ((this.ae != null))
+                if ((this.__RowAddNewEvent != null))
                 {
-                    ae(this, ((Product_DetailsRowAddNewEventArgs)(e)));
+                    __RowAddNewEvent(this, ((Product_DetailsRowAddNewEventArgs)(e)));
                 }
                 base.OnRowAddNew(e);
             }
@@ -84,9 +84,9 @@ namespace C1.Demo
             {
                 // This cast depends on CreateCrudeCurrentChangedEventArgs below returning the
                 // matching typed class.
-                if ((this.af != null))
+                if ((this.__CurrentChangedEvent != null))
                 {
-                    af(this, ((Product_DetailsCurrentChangedEventArgs)(e)));
+                    __CurrentChangedEvent(this, ((Product_DetailsCurrentChangedEventArgs)(e)));
                 }
                 base.OnCurrentChanged(e);
             }

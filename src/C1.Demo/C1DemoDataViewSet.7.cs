@@ -33,8 +33,8 @@ namespace C1.Demo
 			{
 				// The typed handler runs before base.OnRowChanging would otherwise be reached, and
 				// the cast throws for args not made by CreateCrudeRowChangeEventArgs.
-				if (bj != null)
-						bj(this, (ProductsCalculateColumnEventArgs)e);
+				if (CalculateColumn != null)
+						CalculateColumn(this, (ProductsCalculateColumnEventArgs)e);
 				base.OnCalculateColumn(e);
 			}
 			/// <summary>
@@ -45,14 +45,14 @@ namespace C1.Demo
 						{ return new ProductsCalculateColumnEventArgs(); }
 			protected override void OnRowChanging(C1ViewRowChangeEventArgs e)
 			{
-				if (bk != null)
-					bk(this, (ProductsRowChangeEventArgs)e);
+				if (RowChanging != null)
+					RowChanging(this, (ProductsRowChangeEventArgs)e);
 				base.OnRowChanging(e);
 			}
 			protected override void OnRowChanged(C1ViewRowChangeEventArgs e)
 			{
-				if (bl != null)
-					bl(this, (ProductsRowChangeEventArgs)e);
+				if (RowChanged != null)
+					RowChanged(this, (ProductsRowChangeEventArgs)e);
 				base.OnRowChanged(e);
 			}
 			/// <summary>
@@ -63,14 +63,14 @@ namespace C1.Demo
 						{ return new ProductsRowChangeEventArgs(); }
 			protected override void OnColumnChanging(C1ViewColumnChangeEventArgs e)
 			{
-				if (bm != null)
-					bm(this, (ProductsColumnChangeEventArgs)e);
+				if (ColumnChanging != null)
+					ColumnChanging(this, (ProductsColumnChangeEventArgs)e);
 				base.OnColumnChanging(e);
 			}
 			protected override void OnColumnChanged(C1ViewColumnChangeEventArgs e)
 			{
-				if (bn != null)
-					bn(this, (ProductsColumnChangeEventArgs)e);
+				if (ColumnChanged != null)
+					ColumnChanged(this, (ProductsColumnChangeEventArgs)e);
 				base.OnColumnChanged(e);
 			}
 			/// <summary>
@@ -85,8 +85,8 @@ namespace C1.Demo
 			/// </summary>
 			protected override void OnRowAddNew(C1ViewRowAddNewEventArgs e)
 			{
-				if (bo != null)
-					bo(this, (ProductsRowAddNewEventArgs)e);
+				if (RowAddNew != null)
+					RowAddNew(this, (ProductsRowAddNewEventArgs)e);
 				base.OnRowAddNew(e);
 			}
 			protected override C1ViewRowAddNewEventArgs CreateCrudeRowAddNewEventArgs()
@@ -97,8 +97,8 @@ namespace C1.Demo
 			/// </summary>
 			protected override void OnCurrentChanged(C1ViewCurrentChangedEventArgs e)
 			{
-				if (bp != null)
-					bp(this, (ProductsCurrentChangedEventArgs)e);
+				if (CurrentChanged != null)
+					CurrentChanged(this, (ProductsCurrentChangedEventArgs)e);
 				base.OnCurrentChanged(e);
 			}
 			protected override C1ViewCurrentChangedEventArgs CreateCrudeCurrentChangedEventArgs()

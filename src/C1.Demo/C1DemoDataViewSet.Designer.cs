@@ -29,11 +29,11 @@ namespace C1.Demo {
             public event International_SuppliersCurrentChangedEventHandler CurrentChanged {
                 [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
                 add {
-                    this.au += value;
+                    this.CurrentChangedEvent += value;
                 }
                 [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
                 remove {
-                    this.au -= value;
+                    this.CurrentChangedEvent -= value;
                 }
             }
             
@@ -143,8 +143,8 @@ namespace C1.Demo {
             }
             
             protected override void OnCalculateColumn(C1.C1DataExtender.C1ViewColumnCalculateEventArgs e) {
-                if ((this.an != null)) {
-                    this.an(this, ((International_SuppliersCalculateColumnEventArgs)(e)));
+                if ((this.CalculateColumnEvent != null)) {
+                    this.CalculateColumnEvent(this, ((International_SuppliersCalculateColumnEventArgs)(e)));
                 }
                 base.OnCalculateColumn(e);
             }
@@ -154,15 +154,15 @@ namespace C1.Demo {
             }
             
             protected override void OnRowChanging(C1.C1DataExtender.C1ViewRowChangeEventArgs e) {
-                if ((this.ao != null)) {
-                    this.ao(this, ((International_SuppliersRowChangeEventArgs)(e)));
+                if ((this.RowChangingEvent != null)) {
+                    this.RowChangingEvent(this, ((International_SuppliersRowChangeEventArgs)(e)));
                 }
                 base.OnRowChanging(e);
             }
             
             protected override void OnRowChanged(C1.C1DataExtender.C1ViewRowChangeEventArgs e) {
-                if ((this.ap != null)) {
-                    this.ap(this, ((International_SuppliersRowChangeEventArgs)(e)));
+                if ((this.RowChangedEvent != null)) {
+                    this.RowChangedEvent(this, ((International_SuppliersRowChangeEventArgs)(e)));
                 }
                 base.OnRowChanged(e);
             }
@@ -172,15 +172,15 @@ namespace C1.Demo {
             }
             
             protected override void OnColumnChanging(C1.C1DataExtender.C1ViewColumnChangeEventArgs e) {
-                if ((this.aq != null)) {
-                    this.aq(this, ((International_SuppliersColumnChangeEventArgs)(e)));
+                if ((this.ColumnChangingEvent != null)) {
+                    this.ColumnChangingEvent(this, ((International_SuppliersColumnChangeEventArgs)(e)));
                 }
                 base.OnColumnChanging(e);
             }
             
             protected override void OnColumnChanged(C1.C1DataExtender.C1ViewColumnChangeEventArgs e) {
-                if ((this.ar != null)) {
-                    this.ar(this, ((International_SuppliersColumnChangeEventArgs)(e)));
+                if ((this.ColumnChangedEvent != null)) {
+                    this.ColumnChangedEvent(this, ((International_SuppliersColumnChangeEventArgs)(e)));
                 }
                 base.OnColumnChanged(e);
             }
@@ -190,8 +190,8 @@ namespace C1.Demo {
             }
             
             protected override void OnRowAddNew(C1.C1DataExtender.C1ViewRowAddNewEventArgs e) {
-                if ((this.at != null)) {
-                    this.at(this, ((International_SuppliersRowAddNewEventArgs)(e)));
+                if ((this.RowAddNewEvent != null)) {
+                    this.RowAddNewEvent(this, ((International_SuppliersRowAddNewEventArgs)(e)));
                 }
                 base.OnRowAddNew(e);
             }
@@ -201,8 +201,8 @@ namespace C1.Demo {
             }
             
             protected override void OnCurrentChanged(C1.C1DataExtender.C1ViewCurrentChangedEventArgs e) {
-                if ((this.au != null)) {
-                    this.au(this, ((International_SuppliersCurrentChangedEventArgs)(e)));
+                if ((this.CurrentChangedEvent != null)) {
+                    this.CurrentChangedEvent(this, ((International_SuppliersCurrentChangedEventArgs)(e)));
                 }
                 base.OnCurrentChanged(e);
             }
