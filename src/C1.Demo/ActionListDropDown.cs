@@ -127,22 +127,22 @@ namespace C1.Demo
 			ToolStripLabel l = sender as ToolStripLabel;
 
 			// The verb text is passed as the link text, so handlers tell verbs apart by name.
-			if (l != null && cb != null)
+			if (l != null && linkClicked != null)
 			{
 				LinkClickedEventArgs a = new LinkClickedEventArgs(l.Text);
-				cb(this, a);
+				linkClicked(this, a);
 			}
 		}
-		private LinkClickedEventHandler cb;
+		private LinkClickedEventHandler linkClicked;
 		public event LinkClickedEventHandler LinkClicked
 		{
 			add
 			{
-				cb += value;
+				linkClicked += value;
 			}
 			remove
 			{
-				cb -= value;
+				linkClicked -= value;
 			}
 		}
 		private void box_SelectedIndexChanged(object sender, EventArgs e)

@@ -32,16 +32,16 @@ namespace C1.Demo
 			}
 		}
 
-		private EventHandler cc;
+		private EventHandler checkedChanged;
 		public event EventHandler CheckedChanged
 		{
 			add
 			{
-				cc += value;
+				checkedChanged += value;
 			}
 			remove
 			{
-				cc -= value;
+				checkedChanged -= value;
 			}
 		}
 		/// <summary>
@@ -62,8 +62,8 @@ namespace C1.Demo
 		}
 		private void check_CheckedChanged(object sender, EventArgs e)
 		{
-			if (cc != null)
-				cc(this, e);
+			if (checkedChanged != null)
+				checkedChanged(this, e);
 		}
 	}
 }

@@ -22,57 +22,57 @@ namespace C1.Demo
 
 		private WebServer()
 		{
-			string l = AppDomain.CurrentDomain.BaseDirectory;		// For standalone
-			string p = l + "web";
-			string z = p + ".zip";
+			string baseDir = AppDomain.CurrentDomain.BaseDirectory;		// For standalone
+			string webDir = baseDir + "web";
+			string zipFile = webDir + ".zip";
 
 			// The extracted folder is reused only when it is at least as new as the zip.
-			if (Directory.Exists(p) && File.GetLastWriteTime(z) <= Directory.GetLastWriteTime(p))
+			if (Directory.Exists(webDir) && File.GetLastWriteTime(zipFile) <= Directory.GetLastWriteTime(webDir))
 				return;
 
-			if (Directory.Exists(p))
-				Directory.Delete(p, true);	// Ensure we always do fresh installs
+			if (Directory.Exists(webDir))
+				Directory.Delete(webDir, true);	// Ensure we always do fresh installs
 
 			C1.C1Zip.C1ZipFile zip = new C1.C1Zip.C1ZipFile();
-			zip.Open(z);
-			C1ZipEntryCollection e = zip.Entries;
+			zip.Open(zipFile);
+			C1ZipEntryCollection entries = zip.Entries;
 
 			// Create all the necessary directories first
 
-			for (int n = 0; n < e.Count; n++)
+			for (int n = 0; n < entries.Count; n++)
 			{
-				C1ZipEntry u = e[n];
+				C1ZipEntry entry = entries[n];
 
 				// Entries with no compressed data are treated as directories and created first, so
 				// file extraction always finds its parent folders.
-				if (u.SizeCompressed == 0)
+				if (entry.SizeCompressed == 0)
 				{
-					string s = Path.Combine(l, u.FileName);
+					string dir = Path.Combine(baseDir, entry.FileName);
 
-					if (!Directory.Exists(s))
-						Directory.CreateDirectory(s);
+					if (!Directory.Exists(dir))
+						Directory.CreateDirectory(dir);
 				}
 			}
 
 			// Create all the rest
 
-			for (int n = 0; n < e.Count; n++)
+			for (int n = 0; n < entries.Count; n++)
 			{
-				C1ZipEntry u = e[n];
-				if (u.SizeCompressed > 0)
-					e.Extract(n, Path.Combine(l, u.FileName));
+				C1ZipEntry entry = entries[n];
+				if (entry.SizeCompressed > 0)
+					entries.Extract(n, Path.Combine(baseDir, entry.FileName));
 			}
 
 			zip.Close();
 
 			// Copy the database into the extracted site.
 
-			string x = p + @"/App_Data/PritaDex.mdb";
+			string dbFile = webDir + @"/App_Data/PritaDex.mdb";
 			// When network deployed, the database is copied from the deployment data folder
 			// instead of the base directory.
 			if (ApplicationDeployment.IsNetworkDeployed)
-				l = ApplicationDeployment.CurrentDeployment.DataDirectory + "\\";
-			File.Copy(l + "PritaDex.mdb", x);
+				baseDir = ApplicationDeployment.CurrentDeployment.DataDirectory + "\\";
+			File.Copy(baseDir + "PritaDex.mdb", dbFile);
 		}
 		/// <summary>
 		/// Must run before ValidateUrl. A localPort of zero or less disables the local server.
@@ -140,11 +140,11 @@ namespace C1.Demo
 			{
 				try
 				{
-					string s = _localhost + _virtualpath;
-					HttpWebRequest d = (HttpWebRequest)HttpWebRequest.Create(s);
-					HttpWebResponse t = (HttpWebResponse)d.GetResponse();
-					rslt = (t.StatusCode == HttpStatusCode.OK);
-					t.Close();
+					string url = _localhost + _virtualpath;
+					HttpWebRequest request = (HttpWebRequest)HttpWebRequest.Create(url);
+					HttpWebResponse response = (HttpWebResponse)request.GetResponse();
+					rslt = (response.StatusCode == HttpStatusCode.OK);
+					response.Close();
 				}
 				catch { }
 			}
@@ -155,16 +155,16 @@ namespace C1.Demo
 		{
 			try
 			{
-				string v = System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory();
-				string e = Path.Combine(v, "WebDev.WebServer.EXE");
+				string runtimeDir = System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory();
+				string exe = Path.Combine(runtimeDir, "WebDev.WebServer.EXE");
 				// Quotes are stripped so the virtual path cannot break its quoted argument.
 				// Example: /port:8080 /path:"C:\app\web" /vpath:"/Samples".
-				string a = string.Format("/port:{0} /path:\"{1}\" /vpath:\"{2}\"", _localport, _localpath, (_virtualpath ?? string.Empty).Replace("\"", string.Empty));
+				string arguments = string.Format("/port:{0} /path:\"{1}\" /vpath:\"{2}\"", _localport, _localpath, (_virtualpath ?? string.Empty).Replace("\"", string.Empty));
 
 				// Show the WebServer process as hidden (like default).
 				server = new Process();
-				server.StartInfo.FileName = e;
-				server.StartInfo.Arguments = a;
+				server.StartInfo.FileName = exe;
+				server.StartInfo.Arguments = arguments;
 				server.StartInfo.CreateNoWindow = true;
 				server.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
 				server.Start();
@@ -196,9 +196,9 @@ namespace C1.Demo
 				Start();
 
 			// The remote host is prefixed whenever the local server is not used or could not be started.
-			string b = uselocal ? _localhost : _remotehost;
+			string host = uselocal ? _localhost : _remotehost;
 
-			return b + url;
+			return host + url;
 		}
 	}
 }

@@ -26,46 +26,46 @@ namespace C1.Demo
 		{
 			foreach (DictionaryEntry item in tempFiles)
 			{
-				string s = item.Value.ToString();
+				string file = item.Value.ToString();
 
-				if (File.Exists(s))
-					File.Delete(s);
+				if (File.Exists(file))
+					File.Delete(file);
 			}
 		}
 
 		private string GetZipUrl(string url)
 		{
-			UriBuilder u = new UriBuilder(WebServer.Instance.ValidateUrl(url));
+			UriBuilder uri = new UriBuilder(WebServer.Instance.ValidateUrl(url));
 			// Example: "/Sample/Page.aspx" has Segments[1] = "Sample/", so the zip is
 			// "/Sample/site.zip" on the same host.
-			u.Path = string.Format("/{0}site.zip", u.Uri.Segments[1]);
+			uri.Path = string.Format("/{0}site.zip", uri.Uri.Segments[1]);
 
-			return u.ToString();
+			return uri.ToString();
 		}
 		private string GetZipEntryName(string url)
 		{
-			UriBuilder u = new UriBuilder(WebServer.Instance.ValidateUrl(url));
+			UriBuilder uri = new UriBuilder(WebServer.Instance.ValidateUrl(url));
 			// Everything after the first segment is the entry name: "/Sample/Page.aspx" gives
 			// "Page.aspx".
-			return u.Path.Substring(1 + u.Uri.Segments[1].Length);
+			return uri.Path.Substring(1 + uri.Uri.Segments[1].Length);
 		}
 		private string GetTempFileName(string url)
 		{
-			string z = GetZipUrl(url);
+			string zipUrl = GetZipUrl(url);
 
 			// Keyed by the full zip URL, so pages of one site share a download, but local and
 			// remote hosts cache separately.
-			if (!tempFiles.Contains(z))
+			if (!tempFiles.Contains(zipUrl))
 			{
-				string n = Guid.NewGuid().ToString();
-				string f = string.Format("{0}\\{1}.zip", TEMP_DIR, n);
+				string name = Guid.NewGuid().ToString();
+				string file = string.Format("{0}\\{1}.zip", TEMP_DIR, name);
 				WebClient web = new WebClient();
 
-				web.DownloadFile(z, f);
-				tempFiles.Add(z, f);
+				web.DownloadFile(zipUrl, file);
+				tempFiles.Add(zipUrl, file);
 			}
 
-			return tempFiles[z] as string;
+			return tempFiles[zipUrl] as string;
 		}
 		public string GetPageSource(string url)
 		{
