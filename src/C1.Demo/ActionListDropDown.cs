@@ -129,8 +129,7 @@ namespace C1.Demo
 			// The verb text is passed as the link text, so handlers tell verbs apart by name.
 			if (l != null && linkClicked != null)
 			{
-				LinkClickedEventArgs a = new LinkClickedEventArgs(l.Text);
-				linkClicked(this, a);
+				linkClicked(this, new LinkClickedEventArgs(l.Text));
 			}
 		}
 		private LinkClickedEventHandler linkClicked;
@@ -223,8 +222,7 @@ namespace C1.Demo
 				ToolStripSeparator s = e.Item as ToolStripSeparator;
 				// Passing false makes every separator draw horizontally, whatever orientation the
 				// event reported.
-				ToolStripSeparatorRenderEventArgs e2 = new ToolStripSeparatorRenderEventArgs(e.Graphics, s, false);
-				base.OnRenderSeparator(e2);
+				base.OnRenderSeparator(new ToolStripSeparatorRenderEventArgs(e.Graphics, s, false));
 
 				rendering = false;
 			}

@@ -115,13 +115,12 @@ namespace C1.Demo
 				// The Item collection here is indexed from 1 to Count.
 				for (int n = 1; n <= count; n++)
 				{
-					object[] args = { n };
 					object item = projectType.InvokeMember(
 						"Item",
 						BindingFlags.InvokeMethod,
 						null,
 						projectItems,
-						args);
+						new object[] { n });
 				
 					string name = documentType.InvokeMember(
 						"Name",
@@ -158,13 +157,12 @@ namespace C1.Demo
 					project,
 					null);
 
-				object[] args2 = { zipfile };
 				object newZipItem = projectType.InvokeMember(
 					"AddFromFile",
 					BindingFlags.InvokeMethod,
 					null,
 					itemsAtRoot, 
-					args2);
+					new object[] { zipfile });
 
 				object props = documentType.InvokeMember(
 					"Properties",
@@ -172,20 +170,18 @@ namespace C1.Demo
 					null,
 					newZipItem, 
 					null);
-				object[] args3 = { "BuildAction" };
 				object buildActionProp = propertiesType.InvokeMember(
 					"Item",
 					BindingFlags.InvokeMethod,
 					null,
 					props,
-					args3);
-				object[] args4 = { 3 };
+					new object[] { "BuildAction" });
 				propertyType.InvokeMember(
 					"Value",
 					BindingFlags.PutDispProperty,
 					null,
 					buildActionProp,
-					args4);
+					new object[] { 3 });
 
 				// The zip name serves as the message box caption.
 				MessageBox.Show("Zip file updated successfully.", shortName);

@@ -51,14 +51,12 @@ namespace C1.Demo
 		protected override void OnSubscribeControlEvents(Control c)
 		{
 			base.OnSubscribeControlEvents(c);
-			CheckBox chk = (CheckBox)c;
-			chk.CheckedChanged += new EventHandler(check_CheckedChanged);
+			((CheckBox)c).CheckedChanged += new EventHandler(check_CheckedChanged);
 		}
 		protected override void OnUnsubscribeControlEvents(Control c)
 		{
 			base.OnUnsubscribeControlEvents(c);
-			CheckBox chk = (CheckBox)c;
-			chk.CheckedChanged -= new EventHandler(check_CheckedChanged);
+			((CheckBox)c).CheckedChanged -= new EventHandler(check_CheckedChanged);
 		}
 		private void check_CheckedChanged(object sender, EventArgs e)
 		{

@@ -140,8 +140,7 @@ namespace C1.Demo
 			{
 				try
 				{
-					string url = _localhost + _virtualpath;
-					HttpWebRequest request = (HttpWebRequest)HttpWebRequest.Create(url);
+					HttpWebRequest request = (HttpWebRequest)HttpWebRequest.Create(_localhost + _virtualpath);
 					HttpWebResponse response = (HttpWebResponse)request.GetResponse();
 					rslt = (response.StatusCode == HttpStatusCode.OK);
 					response.Close();
@@ -155,8 +154,7 @@ namespace C1.Demo
 		{
 			try
 			{
-				string runtimeDir = System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory();
-				string exe = Path.Combine(runtimeDir, "WebDev.WebServer.EXE");
+				string exe = Path.Combine(System.Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory(), "WebDev.WebServer.EXE");
 				// Quotes are stripped so the virtual path cannot break its quoted argument.
 				// Example: /port:8080 /path:"C:\app\web" /vpath:"/Samples".
 				string arguments = string.Format("/port:{0} /path:\"{1}\" /vpath:\"{2}\"", _localport, _localpath, (_virtualpath ?? string.Empty).Replace("\"", string.Empty));
@@ -196,9 +194,7 @@ namespace C1.Demo
 				Start();
 
 			// The remote host is prefixed whenever the local server is not used or could not be started.
-			string host = uselocal ? _localhost : _remotehost;
-
-			return host + url;
+			return (uselocal ? _localhost : _remotehost) + url;
 		}
 	}
 }

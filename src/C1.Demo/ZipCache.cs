@@ -57,8 +57,7 @@ namespace C1.Demo
 			// remote hosts cache separately.
 			if (!tempFiles.Contains(zipUrl))
 			{
-				string name = Guid.NewGuid().ToString();
-				string file = string.Format("{0}\\{1}.zip", TEMP_DIR, name);
+				string file = string.Format("{0}\\{1}.zip", TEMP_DIR, Guid.NewGuid().ToString());
 				WebClient web = new WebClient();
 
 				web.DownloadFile(zipUrl, file);
