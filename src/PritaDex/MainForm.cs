@@ -41,11 +41,11 @@ namespace PritaDex
 			Color[] colors = { Color.SteelBlue, Color.Goldenrod, Color.SeaGreen, Color.IndianRed };
 			for (int i = 0; i < images.Length; i++)
 			{
-				Bitmap b = new Bitmap(16, 16);
-				using (Graphics g = Graphics.FromImage(b))
+				Bitmap image = new Bitmap(16, 16);
+				using (Graphics g = Graphics.FromImage(image))
 				using (Brush br = new SolidBrush(colors[i]))
 					g.FillRectangle(br, 3, 3, 10, 10);
-				tree.ImageList.Images.Add(images[i], b);
+				tree.ImageList.Images.Add(images[i], image);
 			}
 			tree.AfterSelect += new TreeViewEventHandler(tree_AfterSelect);
 
@@ -98,21 +98,21 @@ namespace PritaDex
 		/// </summary>
 		private void AddNodes(TreeNodeCollection nodes, XmlElement parent, string url)
 		{
-			foreach (XmlNode x in parent.ChildNodes)
+			foreach (XmlNode child in parent.ChildNodes)
 			{
-				XmlElement e = x as XmlElement;
-				if (e == null) continue;
+				XmlElement element = child as XmlElement;
+				if (element == null) continue;
 
-				TreeNode node = nodes.Add(e.GetAttribute("name"));
-				node.ImageKey = node.SelectedImageKey = e.Name;
-				if (e.Name == "demo")
+				TreeNode node = nodes.Add(element.GetAttribute("name"));
+				node.ImageKey = node.SelectedImageKey = element.Name;
+				if (element.Name == "demo")
 				{
-					url = e.GetAttribute("url");
+					url = element.GetAttribute("url");
 					node.Tag = new DemoTag(null, url);
 				}
-				else if (e.Name == "variation")
-					node.Tag = new DemoTag(null, url + "?Variation=" + e.GetAttribute("method"));
-				AddNodes(node.Nodes, e, url);
+				else if (element.Name == "variation")
+					node.Tag = new DemoTag(null, url + "?Variation=" + element.GetAttribute("method"));
+				AddNodes(node.Nodes, element, url);
 			}
 		}
 

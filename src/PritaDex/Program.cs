@@ -15,8 +15,8 @@ namespace PritaDex
 		[STAThread]
 		static void Main()
 		{
-			NameValueCollection s = ConfigurationManager.AppSettings;
-			WebServer.Instance.Initialize(s["LocalHost"], int.Parse(s["LocalPort"]), s["RemoteHost"], s["VirtualPath"]);
+			NameValueCollection settings = ConfigurationManager.AppSettings;
+			WebServer.Instance.Initialize(settings["LocalHost"], int.Parse(settings["LocalPort"]), settings["RemoteHost"], settings["VirtualPath"]);
 
 			Application.EnableVisualStyles();
 			Application.Run(new MainForm());
