@@ -127,22 +127,21 @@ namespace C1.Demo
 			ToolStripLabel l = sender as ToolStripLabel;
 
 			// The verb text is passed as the link text, so handlers tell verbs apart by name.
-			if (l != null && cb != null)
+			if (l != null && linkClicked != null)
 			{
-				LinkClickedEventArgs a = new LinkClickedEventArgs(l.Text);
-				cb(this, a);
+				linkClicked(this, new LinkClickedEventArgs(l.Text));
 			}
 		}
-		private LinkClickedEventHandler cb;
+		private LinkClickedEventHandler linkClicked;
 		public event LinkClickedEventHandler LinkClicked
 		{
 			add
 			{
-				cb += value;
+				linkClicked += value;
 			}
 			remove
 			{
-				cb -= value;
+				linkClicked -= value;
 			}
 		}
 		private void box_SelectedIndexChanged(object sender, EventArgs e)
@@ -223,8 +222,7 @@ namespace C1.Demo
 				ToolStripSeparator s = e.Item as ToolStripSeparator;
 				// Passing false makes every separator draw horizontally, whatever orientation the
 				// event reported.
-				ToolStripSeparatorRenderEventArgs e2 = new ToolStripSeparatorRenderEventArgs(e.Graphics, s, false);
-				base.OnRenderSeparator(e2);
+				base.OnRenderSeparator(new ToolStripSeparatorRenderEventArgs(e.Graphics, s, false));
 
 				rendering = false;
 			}

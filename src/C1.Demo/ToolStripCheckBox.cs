@@ -32,16 +32,16 @@ namespace C1.Demo
 			}
 		}
 
-		private EventHandler cc;
+		private EventHandler checkedChanged;
 		public event EventHandler CheckedChanged
 		{
 			add
 			{
-				cc += value;
+				checkedChanged += value;
 			}
 			remove
 			{
-				cc -= value;
+				checkedChanged -= value;
 			}
 		}
 		/// <summary>
@@ -51,19 +51,17 @@ namespace C1.Demo
 		protected override void OnSubscribeControlEvents(Control c)
 		{
 			base.OnSubscribeControlEvents(c);
-			CheckBox chk = (CheckBox)c;
-			chk.CheckedChanged += new EventHandler(check_CheckedChanged);
+			((CheckBox)c).CheckedChanged += new EventHandler(check_CheckedChanged);
 		}
 		protected override void OnUnsubscribeControlEvents(Control c)
 		{
 			base.OnUnsubscribeControlEvents(c);
-			CheckBox chk = (CheckBox)c;
-			chk.CheckedChanged -= new EventHandler(check_CheckedChanged);
+			((CheckBox)c).CheckedChanged -= new EventHandler(check_CheckedChanged);
 		}
 		private void check_CheckedChanged(object sender, EventArgs e)
 		{
-			if (cc != null)
-				cc(this, e);
+			if (checkedChanged != null)
+				checkedChanged(this, e);
 		}
 	}
 }
